@@ -1,0 +1,242 @@
+namespace WebClassLibrary {
+    using System;
+    using System.Reflection;
+    using System.Runtime.InteropServices;
+    using System.Runtime.CompilerServices;
+
+    /// <summary>
+    /// This Guid must equal the interface IID the runtime registers, or the cast to this interface
+    /// fails.
+    /// </summary>
+    [ComImport()]
+    [Guid("198887E4-AC76-11D0-A77C-00A024A55AB0")]
+    [TypeLibType((short)(4096 | 64 | 16))]
+    public interface IWebClassManager {
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [DispId(1)]
+        void ProcessNoStateWebClass([In, MarshalAs(UnmanagedType.BStr)] string bstrWebClassClass, [In, MarshalAs(UnmanagedType.IDispatch)] object pdispServer, [In, MarshalAs(UnmanagedType.IDispatch)] object pdispApplication, [In, MarshalAs(UnmanagedType.IDispatch)] object pdispSession, [In, MarshalAs(UnmanagedType.IDispatch)] object pdispRequest, [In, MarshalAs(UnmanagedType.IDispatch)] object pdispResponse);
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [DispId(2)]
+        void ProcessRetainInstanceWebClass([In, MarshalAs(UnmanagedType.BStr)] string bstrWebClassClass, [In, MarshalAs(UnmanagedType.BStr)] string bstrWebClassSessionName, [In, MarshalAs(UnmanagedType.IDispatch)] object pdispServer, [In, MarshalAs(UnmanagedType.IDispatch)] object pdispApplication, [In, MarshalAs(UnmanagedType.IDispatch)] object pdispSession, [In, MarshalAs(UnmanagedType.IDispatch)] object pdispRequest, [In, MarshalAs(UnmanagedType.IDispatch)] object pdispResponse);
+    }
+
+    [ComImport()]
+    [Guid("B0CC5081-BE92-11D1-8D11-0000F8756A3E")]
+    [TypeLibType((short)(256 | 16))]
+    [InterfaceType((short)1)]
+    public interface IProcessWebClass {
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        void Process([MarshalAs(UnmanagedType.IDispatch)] object pdispServer, [MarshalAs(UnmanagedType.IDispatch)] object pdispApplication, [MarshalAs(UnmanagedType.IDispatch)] object pdispSession, [MarshalAs(UnmanagedType.IDispatch)] object pdispRequest, [MarshalAs(UnmanagedType.IDispatch)] object pdispResponse);
+    }
+
+    [ComImport()]
+    [Guid("9738BA2E-FD26-11D0-9C55-00C04FB987DF")]
+    [InterfaceType((short)2)]
+    [TypeLibType((short)(4096 | 16))]
+    [DefaultMember("Start")]
+    public interface DWebClassEvents {
+        /// <summary>
+        /// DispId 0 makes Start the default member. TypeLibFunc 512 marks it as the user-interface
+        /// default.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [DispId(0)]
+        [TypeLibFunc((short)512)]
+        void Start();
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [DispId(2)]
+        void BeginRequest();
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [DispId(3)]
+        void EndRequest();
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [DispId(4)]
+        void FatalErrorResponse([In, Out] ref bool SendDefault);
+    }
+
+    [Guid("6CF881A5-FC5F-11D0-9C54-00C04FB987DF")]
+    [ComImport()]
+    [InterfaceType((short)2)]
+    [TypeLibType((short)(4096 | 16))]
+    [DefaultMember("Respond")]
+    public interface DWebItemEvents {
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [DispId(0)]
+        [TypeLibFunc((short)512)]
+        void Respond();
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [DispId(3)]
+        void UserEvent([In, MarshalAs(UnmanagedType.BStr)] string EventName);
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [DispId(5)]
+        void ProcessTag([In, MarshalAs(UnmanagedType.BStr)] string TagName, [Out, MarshalAs(UnmanagedType.BStr)] out string TagContents, out bool SendTags);
+    }
+
+    /// <summary>
+    /// Copies each delegate to a local before the null check so a handler removed between the check
+    /// and the call cannot cause a null dereference.
+    /// </summary>
+    [ClassInterface(ClassInterfaceType.None)]
+    public sealed class DWebClassEvents_SinkHelper : DWebClassEvents {
+        public DWebClassEvents_StartEventHandler m_StartDelegate;
+        public DWebClassEvents_BeginRequestEventHandler m_BeginRequestDelegate;
+        public DWebClassEvents_EndRequestEventHandler m_EndRequestDelegate;
+        public DWebClassEvents_FatalErrorResponseEventHandler m_FatalErrorResponseDelegate;
+        /// <summary>
+        /// Starts at 0 and is public so advise and unadvise code can store the connection cookie
+        /// here.
+        /// </summary>
+        public int m_dwCookie;
+
+        public void Start() {
+            DWebClassEvents_StartEventHandler eventDelegate = m_StartDelegate;
+            if (eventDelegate != null)
+                eventDelegate();
+        }
+
+        public void BeginRequest() {
+            DWebClassEvents_BeginRequestEventHandler eventDelegate = m_BeginRequestDelegate;
+            if (eventDelegate != null)
+                eventDelegate();
+        }
+
+        public void EndRequest() {
+            DWebClassEvents_EndRequestEventHandler eventDelegate = m_EndRequestDelegate;
+            if (eventDelegate != null)
+                eventDelegate();
+        }
+
+        /// <summary>
+        /// With no handler, the SendDefault value passed in is returned unchanged.
+        /// </summary>
+        public void FatalErrorResponse(ref bool a) {
+            DWebClassEvents_FatalErrorResponseEventHandler eventDelegate = m_FatalErrorResponseDelegate;
+            if (eventDelegate != null)
+                eventDelegate(ref a);
+        }
+
+        internal DWebClassEvents_SinkHelper() {
+            m_dwCookie = 0;
+            m_StartDelegate = null;
+            m_BeginRequestDelegate = null;
+            m_EndRequestDelegate = null;
+            m_FatalErrorResponseDelegate = null;
+        }
+    }
+
+    [ClassInterface(ClassInterfaceType.None)]
+    public sealed class DWebItemEvents_SinkHelper : DWebItemEvents {
+        public DWebItemEvents_RespondEventHandler m_RespondDelegate;
+        public DWebItemEvents_UserEventEventHandler m_UserEventDelegate;
+        public DWebItemEvents_ProcessTagEventHandler m_ProcessTagDelegate;
+        public int m_dwCookie;
+
+        public void Respond() {
+            DWebItemEvents_RespondEventHandler eventDelegate = m_RespondDelegate;
+            if (eventDelegate != null)
+                eventDelegate();
+        }
+
+        public void UserEvent(string a) {
+            DWebItemEvents_UserEventEventHandler eventDelegate = m_UserEventDelegate;
+            if (eventDelegate != null)
+                eventDelegate(a);
+        }
+
+        /// <summary>
+        /// Both out values are set before the handler check. With no handler the caller gets null
+        /// contents and SendTags false.
+        /// </summary>
+        public void ProcessTag(string a, out string b, out bool c) {
+            b = null;
+            c = false;
+            DWebItemEvents_ProcessTagEventHandler eventDelegate = m_ProcessTagDelegate;
+            if (eventDelegate != null)
+                eventDelegate(a, out b, out c);
+        }
+
+        internal DWebItemEvents_SinkHelper() {
+            m_dwCookie = 0;
+            m_RespondDelegate = null;
+            m_UserEventDelegate = null;
+            m_ProcessTagDelegate = null;
+        }
+    }
+
+    /// <summary>
+    /// ComVisible(false) keeps these delegates out of COM. Their parameter lists must mirror the
+    /// matching sink methods.
+    /// </summary>
+    [TypeLibType((short)16)]
+    [ComVisible(false)]
+    public delegate void DWebClassEvents_StartEventHandler();
+
+    [TypeLibType((short)16)]
+    [ComVisible(false)]
+    public delegate void DWebClassEvents_BeginRequestEventHandler();
+
+    [TypeLibType((short)16)]
+    [ComVisible(false)]
+    public delegate void DWebClassEvents_EndRequestEventHandler();
+
+    [TypeLibType((short)16)]
+    [ComVisible(false)]
+    public delegate void DWebClassEvents_FatalErrorResponseEventHandler([In, Out] ref bool SendDefault);
+
+    [TypeLibType((short)16)]
+    [ComVisible(false)]
+    public delegate void DWebItemEvents_RespondEventHandler();
+
+    [TypeLibType((short)16)]
+    [ComVisible(false)]
+    public delegate void DWebItemEvents_UserEventEventHandler([In, MarshalAs(UnmanagedType.BStr)] string EventName);
+
+    [TypeLibType((short)16)]
+    [ComVisible(false)]
+    public delegate void DWebItemEvents_ProcessTagEventHandler([In, MarshalAs(UnmanagedType.BStr)] string TagName, [Out, MarshalAs(UnmanagedType.BStr)] out string TagContents, out bool SendTags);
+
+    [Guid("95DCB300-A22D-11D1-B418-9AC9D9000000")]
+    public enum ErrorConstants {
+        wcrErrException = 9000,
+        wcrErrInvalidTokenStartChar = 9001,
+        wcrErrPrefixStringTooLarge = 9002,
+        wcrErrAccessDeniedHtmlTemplate = 9003,
+        wcrErrWebClassRuntimeNotInstalledCorrectly = 9004,
+        wcrErrASPBrowserTypeNotInstalledCorrectly = 9005,
+        wcrErrInvalidHtmlPath = 9006,
+        wcrErrCannotReadHtml = 9007,
+        wcrErrInvalidWebItemInUrl = 9008,
+        wcrErrDanglingXmlTag = 9010,
+        wcrErrNotInternalWebitem = 9012,
+        wcrErrNextCannotEqualCurrent = 9013,
+        wcrErrReadonlyAtRuntime = 9014,
+        wcrErrCannotIndentifyIISVersion = 9015,
+        wcrErrCannotSetNextItemNow = 9016,
+        wcrErrSystemError = 9017
+    }
+
+    [TypeLibType((short)16)]
+    public enum HTMLTagType {
+        tagA,
+        tagFORM,
+        tagIMG,
+        tagAREA,
+        tagBGSOUND,
+        tagFRAME,
+        tagIFRAME,
+        tagSCRIPT,
+        tagMETA,
+        tagEMBED,
+        tagLINK,
+        tagOBJECT,
+        tagAPPLET,
+        tagSTYLE,
+        tagBODY,
+        tagLAYER,
+        tagTABLE,
+        tagTH,
+        tagTD,
+        tagISINDEX,
+        tagINPUT
+    }
+}
