@@ -167,33 +167,129 @@ namespace WebClassLibrary {
     /// ComVisible(false) keeps these delegates out of COM. Their parameter lists must mirror the
     /// matching sink methods.
     /// </summary>
-    [TypeLibType((short)16)]
     [ComVisible(false)]
     public delegate void DWebClassEvents_StartEventHandler();
 
-    [TypeLibType((short)16)]
     [ComVisible(false)]
     public delegate void DWebClassEvents_BeginRequestEventHandler();
 
-    [TypeLibType((short)16)]
     [ComVisible(false)]
     public delegate void DWebClassEvents_EndRequestEventHandler();
 
-    [TypeLibType((short)16)]
     [ComVisible(false)]
     public delegate void DWebClassEvents_FatalErrorResponseEventHandler([In, Out] ref bool SendDefault);
 
-    [TypeLibType((short)16)]
     [ComVisible(false)]
     public delegate void DWebItemEvents_RespondEventHandler();
 
-    [TypeLibType((short)16)]
     [ComVisible(false)]
     public delegate void DWebItemEvents_UserEventEventHandler([In, MarshalAs(UnmanagedType.BStr)] string EventName);
 
-    [TypeLibType((short)16)]
     [ComVisible(false)]
     public delegate void DWebItemEvents_ProcessTagEventHandler([In, MarshalAs(UnmanagedType.BStr)] string TagName, [Out, MarshalAs(UnmanagedType.BStr)] out string TagContents, out bool SendTags);
+
+    /// <summary>
+    /// The events of DWebClassEvents as a .NET caller subscribes them. The runtime creates the
+    /// provider named here on the COM object when the object is cast to this interface.
+    /// </summary>
+    [ComEventInterface(typeof(DWebClassEvents), typeof(DWebClassEvents_EventProvider))]
+    [ComVisible(false)]
+    public interface DWebClassEvents_Event {
+        event DWebClassEvents_StartEventHandler Start;
+        event DWebClassEvents_BeginRequestEventHandler BeginRequest;
+        event DWebClassEvents_EndRequestEventHandler EndRequest;
+        event DWebClassEvents_FatalErrorResponseEventHandler FatalErrorResponse;
+    }
+
+    [ComEventInterface(typeof(DWebItemEvents), typeof(DWebItemEvents_EventProvider))]
+    [ComVisible(false)]
+    public interface DWebItemEvents_Event {
+        event DWebItemEvents_RespondEventHandler Respond;
+        event DWebItemEvents_UserEventEventHandler UserEvent;
+        event DWebItemEvents_ProcessTagEventHandler ProcessTag;
+    }
+
+    /// <summary>
+    /// Joins each event to the add_ and remove_ methods in the other half of this class.
+    /// </summary>
+    internal sealed partial class DWebClassEvents_EventProvider {
+        event DWebClassEvents_StartEventHandler DWebClassEvents_Event.Start {
+            add { add_Start(value); }
+            remove { remove_Start(value); }
+        }
+
+        event DWebClassEvents_BeginRequestEventHandler DWebClassEvents_Event.BeginRequest {
+            add { add_BeginRequest(value); }
+            remove { remove_BeginRequest(value); }
+        }
+
+        event DWebClassEvents_EndRequestEventHandler DWebClassEvents_Event.EndRequest {
+            add { add_EndRequest(value); }
+            remove { remove_EndRequest(value); }
+        }
+
+        event DWebClassEvents_FatalErrorResponseEventHandler DWebClassEvents_Event.FatalErrorResponse {
+            add { add_FatalErrorResponse(value); }
+            remove { remove_FatalErrorResponse(value); }
+        }
+
+        /// <summary>
+        /// Unadvises every sink still advised and releases the connection point. It is cleanup,
+        /// so nothing it meets is thrown on.
+        /// </summary>
+        public void Finalize() {
+            System.Threading.Monitor.Enter(this);
+            try {
+                if (m_ConnectionPoint != null) {
+                    foreach (DWebClassEvents_SinkHelper h in m_aEventSinkHelpers)
+                        m_ConnectionPoint.Unadvise(h.m_dwCookie);
+                    m_aEventSinkHelpers = null;
+                    Marshal.ReleaseComObject(m_ConnectionPoint);
+                }
+            }
+            catch (Exception) {
+            }
+            finally {
+                m_ConnectionPoint = null;
+                System.Threading.Monitor.Exit(this);
+            }
+        }
+    }
+
+    internal sealed partial class DWebItemEvents_EventProvider {
+        event DWebItemEvents_RespondEventHandler DWebItemEvents_Event.Respond {
+            add { add_Respond(value); }
+            remove { remove_Respond(value); }
+        }
+
+        event DWebItemEvents_UserEventEventHandler DWebItemEvents_Event.UserEvent {
+            add { add_UserEvent(value); }
+            remove { remove_UserEvent(value); }
+        }
+
+        event DWebItemEvents_ProcessTagEventHandler DWebItemEvents_Event.ProcessTag {
+            add { add_ProcessTag(value); }
+            remove { remove_ProcessTag(value); }
+        }
+
+        public void Finalize() {
+            System.Threading.Monitor.Enter(this);
+            try {
+                if (m_ConnectionPoint != null) {
+                    foreach (DWebItemEvents_SinkHelper h in m_aEventSinkHelpers)
+                        m_ConnectionPoint.Unadvise(h.m_dwCookie);
+                    m_aEventSinkHelpers = null;
+                    Marshal.ReleaseComObject(m_ConnectionPoint);
+                }
+            }
+            catch (Exception) {
+            }
+            finally {
+                m_ConnectionPoint = null;
+                System.Threading.Monitor.Exit(this);
+            }
+        }
+    }
 
     [Guid("95DCB300-A22D-11D1-B418-9AC9D9000000")]
     public enum ErrorConstants {

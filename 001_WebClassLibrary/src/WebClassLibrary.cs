@@ -76,6 +76,27 @@ namespace WebClassLibrary
     }
 
     /// <summary>
+    /// The designer's web item and web class as the sinks and the collection pass them; nothing
+    /// here calls a member of either.
+    /// </summary>
+    public interface _IDesignWebItem
+    {
+    }
+
+    public interface _IDesignWebClass
+    {
+    }
+
+    /// <summary>
+    /// The collection as _IWebItemsSink passes it: the interface of the WebItems object, over
+    /// _IWebItems.
+    /// </summary>
+    [ComImport, Guid("193556CE-4486-11D1-9C70-00C04FB987DF")]
+    public interface WebItems : _IWebItems
+    {
+    }
+
+    /// <summary>
     /// Sink for collection-level changes, vtable-bound like _IWebItemSink, so the declaration order
     /// of its methods must not change.
     /// </summary>
