@@ -56,9 +56,9 @@ Partial Public Class frmSalesB
         Try
             ' One Try covers all three images, so a missing file stops the thumbnails after it
             ' from loading. Image.FromFile keeps each file open while the image is in use.
-            PictureBox1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\Template1.jpg")
-            PictureBox2.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\Template2.jpg")
-            PictureBox3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\Template3.jpg")
+            PictureBox1.Image = System.Drawing.Image.FromFile(System.IO.Path.Combine(Application.StartupPath, "Template1.jpg"))
+            PictureBox2.Image = System.Drawing.Image.FromFile(System.IO.Path.Combine(Application.StartupPath, "Template2.jpg"))
+            PictureBox3.Image = System.Drawing.Image.FromFile(System.IO.Path.Combine(Application.StartupPath, "Template3.jpg"))
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
         End Try

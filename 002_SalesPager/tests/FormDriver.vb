@@ -1,0 +1,80 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts frmSalesB as the program does and answers the modal boxes and dialogs it opens, which
+''' would otherwise wait for a person.
+''' </summary>
+Module FormDriver
+    ''' <summary>
+    ''' The form constructed, shown and so loaded, as at start.
+    ''' </summary>
+    Function Started() As SalesPager.frmSalesB
+        Dim f As New SalesPager.frmSalesB
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' Runs the action while every modal window it opens is answered by clicking the first of
+    ''' the buttons named that it has, after its text box is given typed, if that is not Nothing.
+    ''' Returns the titles of the windows answered.
+    ''' </summary>
+    Function Answering(ByVal buttons() As String, ByVal action As Action, Optional ByVal typed As String = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each w As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If Not w.Modal OrElse Not w.Visible Then Continue For
+                                   seen.Add(w.Text)
+                                   Dim controls = w.Controls.Cast(Of Control)()
+                                   If typed IsNot Nothing Then controls.OfType(Of TextBox).First.Text = typed
+                                   For Each b In buttons
+                                       Dim button = controls.OfType(Of Button).FirstOrDefault(Function(c) c.Text = b)
+                                       If button IsNot Nothing Then
+                                           button.PerformClick()
+                                           Exit For
+                                       End If
+                                   Next
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    ''' <summary>
+    ''' Clicks a toolbar button by its text, as a person would.
+    ''' </summary>
+    Sub ClickTool(ByVal f As SalesPager.frmSalesB, ByVal text As String)
+        Dim button = f.ToolBar1.Buttons.Cast(Of ToolBarButton).First(Function(b) b.Text = text)
+        GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+            .Invoke(f.ToolBar1, New Object() {New ToolBarButtonClickEventArgs(button)})
+    End Sub
+
+    ''' <summary>
+    ''' Clicks a button after bringing up its tab, since a button a person can't see can't be clicked.
+    ''' </summary>
+    Sub Press(ByVal button As Button)
+        Dim page = button.Parent
+        Do Until page Is Nothing OrElse TypeOf page Is TabPage
+            page = page.Parent
+        Loop
+        If page IsNot Nothing Then CType(page.Parent, TabControl).SelectedTab = CType(page, TabPage)
+        Application.DoEvents()
+        Assert.True(button.CanSelect, button.Name & " can't be clicked")
+        button.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Closes the form answering No, should it ask to save.
+    ''' </summary>
+    Sub Finish(ByVal f As SalesPager.frmSalesB)
+        Answering({"No", "OK"}, Sub() f.Dispose())
+    End Sub
+End Module
