@@ -1,12 +1,14 @@
 Module basINIAccess
+    ' LPWStr keeps the strings ByVal: a Declare's ByVal String is otherwise VBByRefStr, which Mono
+    ' hands over as UTF-8 and can't pass as Nothing.
     Private Declare Unicode Function WritePrivateProfileString Lib "kernel32" Alias _
-               "WritePrivateProfileStringW" (ByVal lpApplicationName As String, ByVal lpKeyName _
-                As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
+               "WritePrivateProfileStringW" (<MarshalAs(UnmanagedType.LPWStr)> ByVal lpApplicationName As String, <MarshalAs(UnmanagedType.LPWStr)> ByVal lpKeyName _
+                As String, <MarshalAs(UnmanagedType.LPWStr)> ByVal lpString As String, <MarshalAs(UnmanagedType.LPWStr)> ByVal lpFileName As String) As Integer
 
     Private Declare Unicode Function GetPrivateProfileString Lib "kernel32" Alias _
-                "GetPrivateProfileStringW" (ByVal lpApplicationName As String, ByVal lpKeyName _
-                As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal _
-                nSize As Integer, ByVal lpFileName As String) As Integer
+                "GetPrivateProfileStringW" (<MarshalAs(UnmanagedType.LPWStr)> ByVal lpApplicationName As String, <MarshalAs(UnmanagedType.LPWStr)> ByVal lpKeyName _
+                As String, <MarshalAs(UnmanagedType.LPWStr)> ByVal lpDefault As String, <MarshalAs(UnmanagedType.LPWStr)> ByVal lpReturnedString As String, ByVal _
+                nSize As Integer, <MarshalAs(UnmanagedType.LPWStr)> ByVal lpFileName As String) As Integer
 
 
     Public Function issINIRead(ByVal INIPath As String, Optional ByVal SectionName As String = Nothing, Optional ByVal KeyName As String = Nothing, Optional ByVal DefaultValue As String = "") As String

@@ -141,6 +141,7 @@ Partial Public Class frmSalesB
                     myDataRow.Delete()
                     fDirty = True
                 End If
+                issBuildBonusesList()
 
             End If
         Catch ex As Exception

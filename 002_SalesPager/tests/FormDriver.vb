@@ -28,7 +28,8 @@ Module FormDriver
                                    If Not w.Modal OrElse Not w.Visible Then Continue For
                                    seen.Add(w.Text)
                                    Dim controls = w.Controls.Cast(Of Control)()
-                                   If typed IsNot Nothing Then controls.OfType(Of TextBox).First.Text = typed
+                                   Dim box = controls.OfType(Of TextBox).FirstOrDefault
+                                   If typed IsNot Nothing AndAlso box IsNot Nothing Then box.Text = typed
                                    For Each b In buttons
                                        Dim button = controls.OfType(Of Button).FirstOrDefault(Function(c) c.Text = b)
                                        If button IsNot Nothing Then
@@ -70,6 +71,13 @@ Module FormDriver
         Assert.True(button.CanSelect, button.Name & " can't be clicked")
         button.PerformClick()
     End Sub
+
+    ''' <summary>
+    ''' The page's DataSet, which the form keeps to itself.
+    ''' </summary>
+    Function PageData(ByVal f As SalesPager.frmSalesB) As DataSet
+        Return CType(GetType(SalesPager.frmSalesB).GetField("myDs", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), DataSet)
+    End Function
 
     ''' <summary>
     ''' Closes the form answering No, should it ask to save.

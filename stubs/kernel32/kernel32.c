@@ -1,39 +1,81 @@
 /* Stand-in for the two profile functions of the Windows DLL kernel32 that basINIAccess calls,
  * GetPrivateProfileStringW and WritePrivateProfileStringW, for Mono, which looks for
- * Lib "kernel32" as libkernel32.so beside the program. The Declare statements' ByVal String
- * parameters are VBByRefStr, which Mono hands over as UTF-8 buffers whatever the character set;
- * the INI file is kept as UTF-8 text. Section and key names match without regard to case, and
- * '\' in a path is a separator. */
+ * Lib "kernel32" as libkernel32.so beside the program. Strings come and go as UTF-16; the INI
+ * file is kept as UTF-8 text. Section and key names match without regard to case, and '\' in a
+ * path is a separator. */
 #include <ctype.h>
 #include <stdint.h>
 #include <stdio.h>
 #include <stdlib.h>
 #include <string.h>
 
-/* The value copied into the caller's buffer of size units, cut to size - 1 bytes at a character
- * boundary and ended with 0; returns the characters copied, counted in UTF-16 units as the
- * caller counts them. */
-static uint32_t copy_out(const char *value, char *buf, uint32_t size)
+typedef uint16_t WCHAR;
+
+/* UTF-16 to a new UTF-8 string; NULL stays NULL. */
+static char *to_utf8(const WCHAR *s)
 {
-    uint32_t n = 0, units = 0;
-    if (!buf || size == 0)
-        return 0;
-    while (value[n]) {
-        unsigned char c = (unsigned char)value[n];
-        uint32_t len = c >= 0xF0 ? 4 : c >= 0xE0 ? 3 : c >= 0xC0 ? 2 : 1;
-        if (n + len > size - 1)
-            break;
-        n += len;
-        units += len == 4 ? 2 : 1;
+    size_t n = 0, o = 0;
+    char *out;
+    if (!s)
+        return NULL;
+    while (s[n])
+        n++;
+    out = malloc(n * 3 + 1);
+    for (size_t i = 0; i < n; i++) {
+        uint32_t c = s[i];
+        if (c >= 0xD800 && c < 0xDC00 && i + 1 < n && s[i + 1] >= 0xDC00 && s[i + 1] < 0xE000)
+            c = 0x10000 + ((c - 0xD800) << 10) + (s[++i] - 0xDC00);
+        if (c < 0x80) {
+            out[o++] = (char)c;
+        } else if (c < 0x800) {
+            out[o++] = (char)(0xC0 | c >> 6);
+            out[o++] = (char)(0x80 | (c & 0x3F));
+        } else if (c < 0x10000) {
+            out[o++] = (char)(0xE0 | c >> 12);
+            out[o++] = (char)(0x80 | ((c >> 6) & 0x3F));
+            out[o++] = (char)(0x80 | (c & 0x3F));
+        } else {
+            out[o++] = (char)(0xF0 | c >> 18);
+            out[o++] = (char)(0x80 | ((c >> 12) & 0x3F));
+            out[o++] = (char)(0x80 | ((c >> 6) & 0x3F));
+            out[o++] = (char)(0x80 | (c & 0x3F));
+        }
     }
-    memcpy(buf, value, n);
-    buf[n] = 0;
-    return units;
+    out[o] = 0;
+    return out;
 }
 
-static char *fix_path(const char *file)
+/* UTF-8 into the caller's UTF-16 buffer of size units, cut to size - 1 and ended with 0;
+ * returns the units copied. */
+static uint32_t copy_out(const char *s, WCHAR *buf, uint32_t size)
 {
-    char *path = file ? strdup(file) : NULL;
+    uint32_t o = 0;
+    const unsigned char *p = (const unsigned char *)s;
+    if (!buf || size == 0)
+        return 0;
+    while (*p) {
+        uint32_t c = *p++;
+        int more = c >= 0xF0 ? 3 : c >= 0xE0 ? 2 : c >= 0xC0 ? 1 : 0;
+        if (more)
+            c &= 0x3F >> more;
+        for (; more && (*p & 0xC0) == 0x80; more--)
+            c = (c << 6) | (*p++ & 0x3F);
+        if (o + (c >= 0x10000 ? 2 : 1) > size - 1)
+            break;
+        if (c >= 0x10000) {
+            buf[o++] = (WCHAR)(0xD800 + ((c - 0x10000) >> 10));
+            buf[o++] = (WCHAR)(0xDC00 + ((c - 0x10000) & 0x3FF));
+        } else {
+            buf[o++] = (WCHAR)c;
+        }
+    }
+    buf[o] = 0;
+    return o;
+}
+
+static char *fix_path(const WCHAR *file)
+{
+    char *path = to_utf8(file);
     for (char *p = path; p && *p; p++)
         if (*p == '\\')
             *p = '/';
@@ -123,10 +165,10 @@ static void free_lines(char **lines, size_t count)
     free(lines);
 }
 
-uint32_t GetPrivateProfileStringW(const char *section, const char *name, const char *def,
-                                  char *ret, uint32_t size, const char *file)
+uint32_t GetPrivateProfileStringW(const WCHAR *app, const WCHAR *key, const WCHAR *def,
+                                  WCHAR *ret, uint32_t size, const WCHAR *file)
 {
-    char *path = fix_path(file), *value = def ? strdup(def) : NULL;
+    char *path = fix_path(file), *section = to_utf8(app), *name = to_utf8(key), *value = to_utf8(def);
     size_t count = 0, first, end;
     char **lines = path ? read_lines(path, &count) : NULL;
     uint32_t n;
@@ -143,13 +185,15 @@ uint32_t GetPrivateProfileStringW(const char *section, const char *name, const c
     n = copy_out(value ? value : "", ret, size);
     free_lines(lines, count);
     free(path);
+    free(section);
+    free(name);
     free(value);
     return n;
 }
 
-int WritePrivateProfileStringW(const char *section, const char *name, const char *value, const char *file)
+int WritePrivateProfileStringW(const WCHAR *app, const WCHAR *key, const WCHAR *str, const WCHAR *file)
 {
-    char *path = fix_path(file);
+    char *path = fix_path(file), *section = to_utf8(app), *name = to_utf8(key), *value = to_utf8(str);
     size_t count = 0, first = 0, end = 0, drop_from = 0, drop_to = 0;
     char **lines = path ? read_lines(path, &count) : NULL, *added = NULL;
     int found = section && find_section(lines, count, section, &first, &end), ok = 0;
@@ -198,5 +242,8 @@ done:
     free_lines(lines, count);
     free(added);
     free(path);
+    free(section);
+    free(name);
+    free(value);
     return ok;
 }
