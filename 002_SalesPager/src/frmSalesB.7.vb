@@ -242,7 +242,7 @@ Partial Public Class frmSalesB
             If File.Exists(txtHeaderGraphics.Text) Then
                 ' The copied file name and the "images/" link are lowercased the same way, so the
                 ' link still matches the file on a case-sensitive web server.
-                myCurrentGraphic = (myGraphicsPath & "\" & Path.GetFileName(txtHeaderGraphics.Text)).ToLower
+                myCurrentGraphic = myGraphicsPath & "\" & Path.GetFileName(txtHeaderGraphics.Text).ToLower
                 File.Copy(txtHeaderGraphics.Text, myCurrentGraphic, True)
                 myOriginalHeaderGraphics = txtHeaderGraphics.Text
                 ' The box briefly holds the relative link so the generated page refers to the
@@ -251,21 +251,21 @@ Partial Public Class frmSalesB
             End If
 
             If File.Exists(txtFooterGraphics.Text) Then
-                myCurrentGraphic = (myGraphicsPath & "\" & Path.GetFileName(txtFooterGraphics.Text)).ToLower
+                myCurrentGraphic = myGraphicsPath & "\" & Path.GetFileName(txtFooterGraphics.Text).ToLower
                 File.Copy(txtFooterGraphics.Text, myCurrentGraphic, True)
                 myOriginalFooterGraphics = txtFooterGraphics.Text
                 txtFooterGraphics.Text = ("images/" & Path.GetFileName(txtFooterGraphics.Text)).ToLower
             End If
 
             If File.Exists(txtECover.Text) Then
-                myCurrentGraphic = (myGraphicsPath & "\" & Path.GetFileName(txtECover.Text)).ToLower
+                myCurrentGraphic = myGraphicsPath & "\" & Path.GetFileName(txtECover.Text).ToLower
                 File.Copy(txtECover.Text, myCurrentGraphic, True)
                 myOriginalECover = txtECover.Text
                 txtECover.Text = ("images/" & Path.GetFileName(txtECover.Text)).ToLower
             End If
 
             If File.Exists(txtBackGraphics.Text) Then
-                myCurrentGraphic = (myGraphicsPath & "\" & Path.GetFileName(txtBackGraphics.Text)).ToLower
+                myCurrentGraphic = myGraphicsPath & "\" & Path.GetFileName(txtBackGraphics.Text).ToLower
                 File.Copy(txtBackGraphics.Text, myCurrentGraphic, True)
                 myOriginalBackGraphics = txtBackGraphics.Text
                 txtBackGraphics.Text = ("images/" & Path.GetFileName(txtBackGraphics.Text)).ToLower

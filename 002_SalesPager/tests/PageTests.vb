@@ -1,0 +1,136 @@
+Public Class PageTests
+    Private Shared Function Count(ByVal text As String, ByVal part As String) As Integer
+        Return (text.Length - text.Replace(part, "").Length) \ part.Length
+    End Function
+
+    ''' <summary>
+    ''' A page with plain and rich fields, two rows in each list and the given template; the
+    ''' PPS is left empty.
+    ''' </summary>
+    Private Shared Function FilledPage(ByVal template As Integer) As SalesPager.frmSalesB
+        Dim f = Started()
+        Press({f.btnTemp1, f.btnTemp2, f.btnTemp3}(template - 1))
+        f.txtPageTitle.Text = "Page title"
+        f.txtMetaDescription.Text = "Meta description"
+        f.txtMetaKeywords.Text = "meta, keywords"
+        f.txtHeaderGraphics.Text = "head.jpg"
+        f.txtECover.Text = "cover.jpg"
+        f.txtFooterGraphics.Text = "foot.jpg"
+        f.txtBackGraphics.Text = "back.jpg"
+        f.txtBorderColor.Text = "#123456"
+        f.txtFullName.Text = "Ann Lee"
+        f.txtProductname.Text = "Widget"
+        f.txtProductPrice.Text = "$49"
+        f.txtPayPalButtonCode.Text = "<form>pay</form>"
+        f.txtOptInForm.Text = "<form>optin</form>"
+        For Each box In {f.txtMainheading, f.txtSubHeading, f.txtOpeningParagraph, f.txtIntoHeadline, f.txtIntroParagraph,
+                         f.txtBoldStatement1, f.txtBoldStatement2, f.txtGuaranteeHeadline, f.txtGuaranteeBody, f.txtFreeGift,
+                         f.txtYouNeedNow, f.txtReasonForPrice, f.txtPS, f.txtClosingheadline, f.txtClosingStatement,
+                         f.txtMainProblem, f.txtWhatYouGet, f.txtReasonCreated, f.txtBenefitSummary}
+            box.Text = box.Name & " text"
+        Next
+        f.txtPS.SelectAll()
+        f.txtPS.SelectionColor = Color.Green
+        For Each name In {"FeatureOne", "FeatureTwo"}
+            f.txtFeature.Text = name
+            f.txtFeatureDesc.Text = name & " described"
+            Press(f.btnSaveFeature)
+        Next
+        For Each name In {"BonusOne", "BonusTwo"}
+            f.txtBonus.Text = name
+            f.txtBonusValue.Text = "$5"
+            f.txtBonusDescription.Text = name & " described"
+            Press(f.btnSaveBonus)
+        Next
+        For Each name In {"TesterOne", "TesterTwo"}
+            f.txtTestimonialName.Text = name
+            f.txtTestimonialURL.Text = "http://" & name & ".invalid"
+            f.txtTestimonial.Text = name & " says"
+            Press(f.btnSaveTest)
+        Next
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub AFilledPageFillsEveryTokenOfTheTemplate()
+        Dim f = FilledPage(2)
+        Try
+            Dim html = IO.File.ReadAllText(f.issCreateHTML(False))
+            Assert.DoesNotContain("%%", html)
+            For Each value In {"<title>Page title</title>", "content=""Meta description""", "content=""meta, keywords""",
+                               "<img src=""head.jpg""", "<img src=""cover.jpg"" align=""right""", "<td Background=foot.jpg ",
+                               "background=""back.jpg""", "bordercolor=""#123456""", "bgcolor=""#ffffcc""", "From the desk of Ann Lee",
+                               "<br>" & Now.DayOfWeek.ToString & ", ", "Sincerely,<br>Ann</p>", "<b>Widget: $49</b>",
+                               "<form>pay</form>", "<form>optin</form>", "P.P.S. </p>"}
+                Assert.Contains(value, html)
+            Next
+            For Each box In {f.txtMainheading, f.txtSubHeading, f.txtOpeningParagraph, f.txtIntoHeadline, f.txtIntroParagraph,
+                             f.txtBoldStatement1, f.txtBoldStatement2, f.txtGuaranteeHeadline, f.txtGuaranteeBody, f.txtFreeGift,
+                             f.txtYouNeedNow, f.txtReasonForPrice, f.txtPS, f.txtClosingheadline, f.txtClosingStatement,
+                             f.txtMainProblem, f.txtWhatYouGet, f.txtReasonCreated, f.txtBenefitSummary}
+                Dim fieldHtml = SalesPager.rtf2html3(box.Rtf, "")
+                Assert.True(Count(html, fieldHtml) = 1, box.Name & ": " & fieldHtml)
+            Next
+            Assert.Contains("<font color=""#008000""", html)
+            For Each rows In {New String() {"<B>FeatureOne - </B>", "<B>FeatureTwo - </B>"}, New String() {">BonusOne</span>", ">BonusTwo</span>"},
+                              New String() {"TesterOne says", "TesterTwo says"}}
+                Assert.Equal(1, Count(html, rows(0)))
+                Assert.Equal(1, Count(html, rows(1)))
+                Assert.True(html.IndexOf(rows(0)) < html.IndexOf(rows(1)))
+            Next
+            Assert.Equal(1, Count(html, "sweeten the pot"))
+            Assert.Contains("Bonus #2: ", html)
+        Finally
+            Finish(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TemplateThreeLeavesOutTheHeaderAndTheECover()
+        Dim f = FilledPage(3)
+        Try
+            Dim html = IO.File.ReadAllText(f.issCreateHTML(False))
+            Assert.DoesNotContain("head.jpg", html)
+            Assert.DoesNotContain("cover.jpg", html)
+            Assert.Contains("<td Background=foot.jpg ", html)
+            Assert.DoesNotContain("%%", html)
+        Finally
+            Finish(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SaveHtmlFileWritesTheProjectWithItsImages()
+        Dim art = IO.Path.Combine(IO.Path.GetTempPath(), "SalesPagerArt")
+        Dim project = IO.Path.Combine(Application.StartupPath, "savedprojects", "TestProject")
+        IO.Directory.CreateDirectory(art)
+        If IO.Directory.Exists(project) Then IO.Directory.Delete(project, True)
+        Dim f = FilledPage(1)
+        Try
+            Dim originals As New List(Of String)
+            For Each box In {f.txtHeaderGraphics, f.txtECover, f.txtFooterGraphics, f.txtBackGraphics}
+                Dim file = IO.Path.Combine(art, box.Name.Substring(3) & ".JPG")
+                IO.File.WriteAllText(file, box.Name)
+                box.Text = file
+                originals.Add(file)
+            Next
+            Dim seen = Answering({"OK"}, Sub() Press(f.btnSaveHTML), "TestProject")
+            Assert.Equal(2, seen.Count)
+
+            Dim html = IO.File.ReadAllText(IO.Path.Combine(project, "index.html"))
+            For Each name In {"headergraphics", "ecover", "footergraphics", "backgraphics"}
+                Assert.True(IO.File.Exists(IO.Path.Combine(project, "images", name & ".jpg")), name)
+            Next
+            Assert.Equal("txtHeaderGraphics", IO.File.ReadAllText(IO.Path.Combine(project, "images", "headergraphics.jpg")))
+            Assert.Contains("<img src=""images/headergraphics.jpg""", html)
+            Assert.Contains("<img src=""images/ecover.jpg""", html)
+            Assert.Contains("<td Background=images/footergraphics.jpg ", html)
+            Assert.Contains("background=""images/backgraphics.jpg""", html)
+            Assert.Equal(originals, {f.txtHeaderGraphics.Text, f.txtECover.Text, f.txtFooterGraphics.Text, f.txtBackGraphics.Text})
+        Finally
+            IO.Directory.Delete(art, True)
+            If IO.Directory.Exists(project) Then IO.Directory.Delete(project, True)
+            Finish(f)
+        End Try
+    End Sub
+End Class
