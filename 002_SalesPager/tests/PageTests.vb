@@ -3,6 +3,13 @@ Public Class PageTests
         Return (text.Length - text.Replace(part, "").Length) \ part.Length
     End Function
 
+    Private Shared Function RichBoxes(ByVal f As SalesPager.frmSalesB) As RichTextBox()
+        Return {f.txtMainheading, f.txtSubHeading, f.txtOpeningParagraph, f.txtIntoHeadline, f.txtIntroParagraph,
+                f.txtBoldStatement1, f.txtBoldStatement2, f.txtGuaranteeHeadline, f.txtGuaranteeBody, f.txtFreeGift,
+                f.txtYouNeedNow, f.txtReasonForPrice, f.txtPS, f.txtClosingheadline, f.txtClosingStatement,
+                f.txtMainProblem, f.txtWhatYouGet, f.txtReasonCreated, f.txtBenefitSummary}
+    End Function
+
     ''' <summary>
     ''' A page with plain and rich fields, two rows in each list and the given template; the
     ''' PPS is left empty.
@@ -23,10 +30,7 @@ Public Class PageTests
         f.txtProductPrice.Text = "$49"
         f.txtPayPalButtonCode.Text = "<form>pay</form>"
         f.txtOptInForm.Text = "<form>optin</form>"
-        For Each box In {f.txtMainheading, f.txtSubHeading, f.txtOpeningParagraph, f.txtIntoHeadline, f.txtIntroParagraph,
-                         f.txtBoldStatement1, f.txtBoldStatement2, f.txtGuaranteeHeadline, f.txtGuaranteeBody, f.txtFreeGift,
-                         f.txtYouNeedNow, f.txtReasonForPrice, f.txtPS, f.txtClosingheadline, f.txtClosingStatement,
-                         f.txtMainProblem, f.txtWhatYouGet, f.txtReasonCreated, f.txtBenefitSummary}
+        For Each box In RichBoxes(f)
             box.Text = box.Name & " text"
         Next
         f.txtPS.SelectAll()
@@ -64,10 +68,7 @@ Public Class PageTests
                                "<form>pay</form>", "<form>optin</form>", "P.P.S. </p>"}
                 Assert.Contains(value, html)
             Next
-            For Each box In {f.txtMainheading, f.txtSubHeading, f.txtOpeningParagraph, f.txtIntoHeadline, f.txtIntroParagraph,
-                             f.txtBoldStatement1, f.txtBoldStatement2, f.txtGuaranteeHeadline, f.txtGuaranteeBody, f.txtFreeGift,
-                             f.txtYouNeedNow, f.txtReasonForPrice, f.txtPS, f.txtClosingheadline, f.txtClosingStatement,
-                             f.txtMainProblem, f.txtWhatYouGet, f.txtReasonCreated, f.txtBenefitSummary}
+            For Each box In RichBoxes(f)
                 Dim fieldHtml = SalesPager.rtf2html3(box.Rtf, "")
                 Assert.True(Count(html, fieldHtml) = 1, box.Name & ": " & fieldHtml)
             Next
