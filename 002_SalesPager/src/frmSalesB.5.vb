@@ -171,6 +171,8 @@ Partial Public Class frmSalesB
     End Sub
 
     Sub issDisableFontButtons(ByVal sender As Object, ByVal e As EventArgs)
+        ' Where the toolbar takes the focus when clicked (Mono), the buttons stay on for the box.
+        If ActiveControl Is ToolBar1 Then Exit Sub
         tbbFont.Enabled = False
         tbbForeColor.Enabled = False
     End Sub

@@ -62,29 +62,38 @@ Public Class EditingTests
             Application.DoEvents()
             f.txtMainheading.Focus()
             Application.DoEvents()
-            Assert.True(f.tbbFont.Enabled)
-            Assert.True(f.tbbForeColor.Enabled)
+            ' A click moves the focus to the toolbar before the button takes it.
+            Dim clickFromBox = Sub(text As String)
+                                   f.ToolBar1.Focus()
+                                   Application.DoEvents()
+                                   Assert.Same(f.ToolBar1, f.ActiveControl)
+                                   Assert.True(f.tbbFont.Enabled)
+                                   Assert.True(f.tbbForeColor.Enabled)
+                                   ClickTool(f, text)
+                               End Sub
             f.txtMainheading.Text = "Big news today"
 
             f.txtMainheading.Select(0, 3)
             f.FontDialog1.Font = New Font(FontFamily.GenericSerif, 20, FontStyle.Italic)
-            Answering({"Cancel"}, Sub() ClickTool(f, "Font"))
+            Answering({"Cancel"}, Sub() clickFromBox("Font"))
             Assert.True(f.txtMainheading.SelectionFont.Italic)
             f.txtMainheading.Select(4, 4)
             Assert.False(f.txtMainheading.SelectionFont.Italic)
 
             f.txtMainheading.Select(0, 0)
             f.ColorDialog1.Color = Color.Red
-            Answering({"OK"}, Sub() ClickTool(f, "Color"))
+            Answering({"OK"}, Sub() clickFromBox("Color"))
             Assert.Equal(Color.Red.ToArgb, f.txtMainheading.ForeColor.ToArgb)
 
             f.txtSubHeading.Focus()
             Application.DoEvents()
             f.txtSubHeading.Select(0, 0)
             f.txtMainheading.Select(0, 3)
-            Answering({"OK"}, Sub() ClickTool(f, "Color"))
+            Answering({"OK"}, Sub() clickFromBox("Color"))
             Assert.Equal(Color.Red.ToArgb, f.txtSubHeading.ForeColor.ToArgb)
 
+            f.txtSubHeading.Focus()
+            Application.DoEvents()
             Press(f.btnTemp1)
             Assert.False(f.tbbFont.Enabled)
             Assert.False(f.tbbForeColor.Enabled)
