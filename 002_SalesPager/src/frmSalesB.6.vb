@@ -356,6 +356,11 @@ Partial Public Class frmSalesB
                 ' New, Open and Save go ahead only when issSaveFile returns True.
                 If issSaveFile() Then
                     issCreateNewPage()
+                    ' Shows the empty page as Open shows a file. That clears Day and Time, so the
+                    ' page is made once more to set them; the next Save asks for a name.
+                    issLoadFromDataSet()
+                    issCreateNewPage()
+                    gsOpenFileName = ""
                     fDirty = False
                 End If
             Case "Open"

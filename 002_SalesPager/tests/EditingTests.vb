@@ -12,6 +12,21 @@ Public Class EditingTests
         list.Items(index).Selected = True
     End Sub
 
+    Private Shared Sub FillHeadlineAndRows(ByVal f As SalesPager.frmSalesB)
+        f.txtMainheading.Text = "Headline"
+        f.txtFeature.Text = "Fast"
+        f.txtFeatureDesc.Text = "Very"
+        Press(f.btnSaveFeature)
+        f.txtBonus.Text = "Guide"
+        f.txtBonusValue.Text = "$10"
+        f.txtBonusDescription.Text = "A guide"
+        Press(f.btnSaveBonus)
+        f.txtTestimonialName.Text = "Ann"
+        f.txtTestimonialURL.Text = "http://ann.invalid"
+        f.txtTestimonial.Text = "Yes"
+        Press(f.btnSaveTest)
+    End Sub
+
     <Fact>
     Public Sub ChoosingATemplateSetsTheFieldTheGraphicsAndGoesOn()
         Dim f = Started()
@@ -233,20 +248,9 @@ Public Class EditingTests
         Try
             Press(f.btnTemp2)
             f.txtPageTitle.Text = "My page"
-            f.txtMainheading.Text = "Headline"
+            FillHeadlineAndRows(f)
             f.txtMainheading.SelectAll()
             f.txtMainheading.SelectionColor = Color.Blue
-            f.txtFeature.Text = "Fast"
-            f.txtFeatureDesc.Text = "Very"
-            Press(f.btnSaveFeature)
-            f.txtBonus.Text = "Guide"
-            f.txtBonusValue.Text = "$10"
-            f.txtBonusDescription.Text = "A guide"
-            Press(f.btnSaveBonus)
-            f.txtTestimonialName.Text = "Ann"
-            f.txtTestimonialURL.Text = "http://ann.invalid"
-            f.txtTestimonial.Text = "Yes"
-            Press(f.btnSaveTest)
             f.SaveFileDialog1.FileName = file
             Assert.Equal(2, Answering({"Yes", "Save"}, Sub() ClickTool(f, "Save")).Count)
             Assert.True(IO.File.Exists(file))
@@ -273,16 +277,38 @@ Public Class EditingTests
 
     <Fact>
     Public Sub NewStartsAnEmptyPageAndClosingWithNoChangesDoesNotAsk()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "SalesPagerOld.xml")
+        Dim other = IO.Path.Combine(IO.Path.GetTempPath(), "SalesPagerNew.xml")
         Dim f = Started()
-        f.txtFeature.Text = "Fast"
-        f.txtFeatureDesc.Text = "Very"
-        Press(f.btnSaveFeature)
-        Assert.Single(Answering({"No"}, Sub() ClickTool(f, "New")))
-        Assert.Equal(0, PageData(f).Tables("Features").Rows.Count)
-        Assert.Equal(0, PageData(f).Tables("Fields").Rows.Count)
-        Assert.Equal(Now.DayOfWeek.ToString, f.txtDate.Text)
+        Try
+            FillHeadlineAndRows(f)
+            f.SaveFileDialog1.FileName = file
+            Answering({"Yes", "Save"}, Sub() ClickTool(f, "Save"))
+            Dim saved = IO.File.ReadAllText(file)
+            f.txtPageTitle.Text = "Changed"
 
-        Assert.Empty(Answering({"Cancel"}, Sub() f.Close()))
-        Assert.True(f.IsDisposed)
+            Assert.Single(Answering({"No"}, Sub() ClickTool(f, "New")))
+            Assert.Equal(0, PageData(f).Tables("Features").Rows.Count)
+            Assert.Equal(0, PageData(f).Tables("Fields").Rows.Count)
+            Assert.Equal("", f.txtMainheading.Text)
+            For Each list In {f.lstFeatures, f.lstBonuses, f.lstTestimonials}
+                Assert.Empty(Shown(list))
+            Next
+            Assert.Equal(Now.DayOfWeek.ToString, f.txtDate.Text)
+            Assert.NotEqual("", f.txtTime.Text)
+
+            f.txtPageTitle.Text = "Another"
+            f.SaveFileDialog1.FileName = other
+            Assert.Equal(2, Answering({"Yes", "Save"}, Sub() ClickTool(f, "Save")).Count)
+            Assert.Equal(saved, IO.File.ReadAllText(file))
+            Assert.True(IO.File.Exists(other))
+
+            Assert.Empty(Answering({"Cancel"}, Sub() f.Close()))
+            Assert.True(f.IsDisposed)
+        Finally
+            IO.File.Delete(file)
+            IO.File.Delete(other)
+            If Not f.IsDisposed Then Finish(f)
+        End Try
     End Sub
 End Class
