@@ -12,21 +12,6 @@ Public Class EditingTests
         list.Items(index).Selected = True
     End Sub
 
-    Private Shared Sub FillHeadlineAndRows(ByVal f As SalesPager.frmSalesB)
-        f.txtMainheading.Text = "Headline"
-        f.txtFeature.Text = "Fast"
-        f.txtFeatureDesc.Text = "Very"
-        Press(f.btnSaveFeature)
-        f.txtBonus.Text = "Guide"
-        f.txtBonusValue.Text = "$10"
-        f.txtBonusDescription.Text = "A guide"
-        Press(f.btnSaveBonus)
-        f.txtTestimonialName.Text = "Ann"
-        f.txtTestimonialURL.Text = "http://ann.invalid"
-        f.txtTestimonial.Text = "Yes"
-        Press(f.btnSaveTest)
-    End Sub
-
     <Fact>
     Public Sub ChoosingATemplateSetsTheFieldTheGraphicsAndGoesOn()
         Dim f = Started()
@@ -248,9 +233,20 @@ Public Class EditingTests
         Try
             Press(f.btnTemp2)
             f.txtPageTitle.Text = "My page"
-            FillHeadlineAndRows(f)
+            f.txtMainheading.Text = "Headline"
             f.txtMainheading.SelectAll()
             f.txtMainheading.SelectionColor = Color.Blue
+            f.txtFeature.Text = "Fast"
+            f.txtFeatureDesc.Text = "Very"
+            Press(f.btnSaveFeature)
+            f.txtBonus.Text = "Guide"
+            f.txtBonusValue.Text = "$10"
+            f.txtBonusDescription.Text = "A guide"
+            Press(f.btnSaveBonus)
+            f.txtTestimonialName.Text = "Ann"
+            f.txtTestimonialURL.Text = "http://ann.invalid"
+            f.txtTestimonial.Text = "Yes"
+            Press(f.btnSaveTest)
             f.SaveFileDialog1.FileName = file
             Assert.Equal(2, Answering({"Yes", "Save"}, Sub() ClickTool(f, "Save")).Count)
             Assert.True(IO.File.Exists(file))
@@ -279,9 +275,8 @@ Public Class EditingTests
     Public Sub NewStartsAnEmptyPageAndClosingWithNoChangesDoesNotAsk()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "SalesPagerOld.xml")
         Dim other = IO.Path.Combine(IO.Path.GetTempPath(), "SalesPagerNew.xml")
-        Dim f = Started()
+        Dim f = FilledPage(1)
         Try
-            FillHeadlineAndRows(f)
             f.SaveFileDialog1.FileName = file
             Answering({"Yes", "Save"}, Sub() ClickTool(f, "Save"))
             Dim saved = IO.File.ReadAllText(file)
@@ -290,7 +285,9 @@ Public Class EditingTests
             Assert.Single(Answering({"No"}, Sub() ClickTool(f, "New")))
             Assert.Equal(0, PageData(f).Tables("Features").Rows.Count)
             Assert.Equal(0, PageData(f).Tables("Fields").Rows.Count)
-            Assert.Equal("", f.txtMainheading.Text)
+            For Each box In RichBoxes(f)
+                Assert.Equal("", box.Text)
+            Next
             For Each list In {f.lstFeatures, f.lstBonuses, f.lstTestimonials}
                 Assert.Empty(Shown(list))
             Next

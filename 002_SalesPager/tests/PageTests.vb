@@ -3,58 +3,6 @@ Public Class PageTests
         Return (text.Length - text.Replace(part, "").Length) \ part.Length
     End Function
 
-    Private Shared Function RichBoxes(ByVal f As SalesPager.frmSalesB) As RichTextBox()
-        Return {f.txtMainheading, f.txtSubHeading, f.txtOpeningParagraph, f.txtIntoHeadline, f.txtIntroParagraph,
-                f.txtBoldStatement1, f.txtBoldStatement2, f.txtGuaranteeHeadline, f.txtGuaranteeBody, f.txtFreeGift,
-                f.txtYouNeedNow, f.txtReasonForPrice, f.txtPS, f.txtClosingheadline, f.txtClosingStatement,
-                f.txtMainProblem, f.txtWhatYouGet, f.txtReasonCreated, f.txtBenefitSummary}
-    End Function
-
-    ''' <summary>
-    ''' A page with plain and rich fields, two rows in each list and the given template; the
-    ''' PPS is left empty.
-    ''' </summary>
-    Private Shared Function FilledPage(ByVal template As Integer) As SalesPager.frmSalesB
-        Dim f = Started()
-        Press({f.btnTemp1, f.btnTemp2, f.btnTemp3}(template - 1))
-        f.txtPageTitle.Text = "Page title"
-        f.txtMetaDescription.Text = "Meta description"
-        f.txtMetaKeywords.Text = "meta, keywords"
-        f.txtHeaderGraphics.Text = "head.jpg"
-        f.txtECover.Text = "cover.jpg"
-        f.txtFooterGraphics.Text = "foot.jpg"
-        f.txtBackGraphics.Text = "back.jpg"
-        f.txtBorderColor.Text = "#123456"
-        f.txtFullName.Text = "Ann Lee"
-        f.txtProductname.Text = "Widget"
-        f.txtProductPrice.Text = "$49"
-        f.txtPayPalButtonCode.Text = "<form>pay</form>"
-        f.txtOptInForm.Text = "<form>optin</form>"
-        For Each box In RichBoxes(f)
-            box.Text = box.Name & " text"
-        Next
-        f.txtPS.SelectAll()
-        f.txtPS.SelectionColor = Color.Green
-        For Each name In {"FeatureOne", "FeatureTwo"}
-            f.txtFeature.Text = name
-            f.txtFeatureDesc.Text = name & " described"
-            Press(f.btnSaveFeature)
-        Next
-        For Each name In {"BonusOne", "BonusTwo"}
-            f.txtBonus.Text = name
-            f.txtBonusValue.Text = "$5"
-            f.txtBonusDescription.Text = name & " described"
-            Press(f.btnSaveBonus)
-        Next
-        For Each name In {"TesterOne", "TesterTwo"}
-            f.txtTestimonialName.Text = name
-            f.txtTestimonialURL.Text = "http://" & name & ".invalid"
-            f.txtTestimonial.Text = name & " says"
-            Press(f.btnSaveTest)
-        Next
-        Return f
-    End Function
-
     <Fact>
     Public Sub AFilledPageFillsEveryTokenOfTheTemplate()
         Dim f = FilledPage(2)
