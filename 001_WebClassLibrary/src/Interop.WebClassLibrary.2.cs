@@ -53,7 +53,9 @@ namespace WebClassLibrary {
 		public void remove_FatalErrorResponse(DWebClassEvents_FatalErrorResponseEventHandler f) {
 			System.Threading.Monitor.Enter(this);
 			try {
-				int count = m_aEventSinkHelpers.Count;
+				// There is no list before the first add_ or after the last remove_ or Dispose, and so
+				// nothing to remove.
+				int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
 				int index = 0;
 				for (
 				; ((index < count) 
@@ -112,7 +114,7 @@ namespace WebClassLibrary {
 		public void remove_EndRequest(DWebClassEvents_EndRequestEventHandler f) {
 			System.Threading.Monitor.Enter(this);
 			try {
-				int count = m_aEventSinkHelpers.Count;
+				int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
 				int index = 0;
 				for (
 				; ((index < count) 
@@ -160,7 +162,7 @@ namespace WebClassLibrary {
 		public void remove_BeginRequest(DWebClassEvents_BeginRequestEventHandler f) {
 			System.Threading.Monitor.Enter(this);
 			try {
-				int count = m_aEventSinkHelpers.Count;
+				int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
 				int index = 0;
 				for (
 				; ((index < count) 
@@ -208,7 +210,7 @@ namespace WebClassLibrary {
 		public void remove_Start(DWebClassEvents_StartEventHandler f) {
 			System.Threading.Monitor.Enter(this);
 			try {
-				int count = m_aEventSinkHelpers.Count;
+				int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
 				int index = 0;
 				for (
 				; ((index < count) 
@@ -289,7 +291,7 @@ namespace WebClassLibrary {
 		public void remove_ProcessTag(DWebItemEvents_ProcessTagEventHandler f) {
 			System.Threading.Monitor.Enter(this);
 			try {
-				int count = m_aEventSinkHelpers.Count;
+				int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
 				int index = 0;
 				for (
 				; ((index < count) 
@@ -339,7 +341,7 @@ namespace WebClassLibrary {
 		public void remove_UserEvent(DWebItemEvents_UserEventEventHandler f) {
 			System.Threading.Monitor.Enter(this);
 			try {
-				int count = m_aEventSinkHelpers.Count;
+				int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
 				int index = 0;
 				for (
 				; ((index < count) 
@@ -387,7 +389,7 @@ namespace WebClassLibrary {
 		public void remove_Respond(DWebItemEvents_RespondEventHandler f) {
 			System.Threading.Monitor.Enter(this);
 			try {
-				int count = m_aEventSinkHelpers.Count;
+				int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
 				int index = 0;
 				for (
 				; ((index < count) 

@@ -97,6 +97,26 @@ namespace WebClassLibrary.Tests {
         }
 
         [Fact]
+        public void RemovingAHandlerWithNoListDoesNothing() {
+            var webClass = Events<DWebClassEvents_Event>(runtime);
+            var webItem = Events<DWebItemEvents_Event>(runtime);
+            DWebClassEvents_StartEventHandler start = () => calls.Add("Start");
+            DWebItemEvents_RespondEventHandler respond = () => calls.Add("Respond");
+
+            // Before any add, and after Dispose has dropped the list.
+            webClass.Start -= start;
+            webItem.Respond -= respond;
+            webItem.Respond += respond;
+            ((IDisposable)webItem).Dispose();
+            webItem.Respond -= respond;
+
+            webClass.Start += start;
+            runtime.RaiseStart();
+            runtime.RaiseRespond();
+            Assert.Equal(new[] { "Start" }, calls);
+        }
+
+        [Fact]
         public void DisposeUnadvisesEverySinkStillAdvised() {
             var webClass = Events<DWebClassEvents_Event>(runtime);
             var webItem = Events<DWebItemEvents_Event>(runtime);
