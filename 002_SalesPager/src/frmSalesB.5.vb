@@ -159,6 +159,8 @@ Partial Public Class frmSalesB
         Dim linGradBrush As New LinearGradientBrush(Me.DisplayRectangle, AliceBlue, CornflowerBlue, LinearGradientMode.ForwardDiagonal)
         g.DrawRectangle(penOutline, myRect)
         g.FillRectangle(linGradBrush, myRect)
+        penOutline.Dispose()
+        linGradBrush.Dispose()
 
     End Sub
 
@@ -258,9 +260,8 @@ Partial Public Class frmSalesB
             Dim dr As DataRow, drs() As DataRow
             Dim bNewRow As Boolean = False
 
-            ' Only non-empty text is written; an empty box adds no row and leaves any stored row
-            ' as it is.
-            If CType(txtText.text, Object) <> "" Then
+            ' Only non-empty text adds a row; an empty box clears a stored row.
+            If CType(txtText.text, Object) <> "" OrElse myDs.Tables("Fields").Select("FieldName='" & sFieldName & "'").Length > 0 Then
                 ' The field name is spliced into a DataTable filter, so it must not contain a
                 ' single quote. Only the first matching row is used.
                 drs = myDs.Tables("Fields").Select("FieldName='" & sFieldName & "'")

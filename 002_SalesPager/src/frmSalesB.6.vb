@@ -126,7 +126,7 @@ Partial Public Class frmSalesB
         Dim sTemp As String
         Dim sNewFileName As String
         Dim iTemp, iStart, j, k, i As Integer
-        Dim Encoder As System.Text.ASCIIEncoding
+        Dim Encoder As System.Text.UTF8Encoding
         Dim temp() As Byte
         Dim myRows() As DataRow
         Dim myRow As DataRow
@@ -249,13 +249,14 @@ Partial Public Class frmSalesB
             ' Any earlier InUse.html is deleted first because CreateNew fails if the file exists.
             ' Every generation overwrites this same work file.
             fs = System.IO.File.Open(sNewFileName, System.IO.FileMode.CreateNew)
-            ' ASCIIEncoding writes one byte per character, so the buffer is sHTML.Length bytes.
-            ' Any character outside ASCII is written as "?".
-            Encoder = New System.Text.ASCIIEncoding()
-            ReDim temp(sHTML.Length - 1)
+            ' UTF-8 keeps every character, and the byte order mark written first tells the browser
+            ' the file is UTF-8.
+            Encoder = New System.Text.UTF8Encoding(True)
+            ReDim temp(Encoder.GetByteCount(sHTML) - 1)
             Encoder.GetBytes(sHTML, 0, sHTML.Length, temp, 0)
 
             'write replaced file
+            fs.Write(Encoder.GetPreamble, 0, Encoder.GetPreamble.Length)
             fs.Write(temp, 0, temp.Length)
             fs.Close()
 
@@ -402,10 +403,9 @@ Partial Public Class frmSalesB
             Case "Preview"
                 issCreateHTML(True)
             Case "Font"
+                ' Cancel changes nothing. With no selection, the whole box's font changes.
+                If Me.FontDialog1.ShowDialog() = DialogResult.Cancel Then Exit Select
                 fDirty = True
-                ' The dialog result is not checked, so the dialog's current Font is applied even
-                ' on Cancel. With no selection, the whole box's font changes.
-                Me.FontDialog1.ShowDialog()
                 If txtCurTextBox.SelectedText.Length > 0 Then
                     txtCurTextBox.SelectionFont = Me.FontDialog1.Font
                 Else
@@ -414,9 +414,9 @@ Partial Public Class frmSalesB
 
 
             Case "Color"
+                ' As with Font, Cancel changes nothing.
+                If Me.ColorDialog1.ShowDialog() = DialogResult.Cancel Then Exit Select
                 fDirty = True
-                ' As with Font, the color is applied whatever button closed the dialog.
-                Me.ColorDialog1.ShowDialog()
                 If txtCurTextBox.SelectedText.Length > 0 Then
                     txtCurTextBox.SelectionColor = Me.ColorDialog1.Color
                 Else

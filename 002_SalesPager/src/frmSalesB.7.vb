@@ -299,7 +299,7 @@ Partial Public Class frmSalesB
         Dim strSTH, strText As String
         Dim start, Last As Integer
 
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
         txtBorderColor.BackColor = ColorDialog1.Color
 
         ' txtColor is used as a converter. The chosen color is applied to all of its text, the RTF
@@ -323,7 +323,7 @@ Partial Public Class frmSalesB
         Dim strSTH, strText As String
         Dim start, Last As Integer
 
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
         txtBackGraphics.BackColor = ColorDialog1.Color
 
         txtColor.SelectAll()
@@ -344,7 +344,7 @@ Partial Public Class frmSalesB
         Dim strSTH, strText As String
         Dim start, Last As Integer
 
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
         txtTestimonialColor.BackColor = ColorDialog1.Color
 
         txtColor.SelectAll()
@@ -363,7 +363,7 @@ Partial Public Class frmSalesB
         Dim strSTH, strText As String
         Dim start, Last As Integer
 
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
         txtGuaranteeColor.BackColor = ColorDialog1.Color
 
         txtColor.SelectAll()

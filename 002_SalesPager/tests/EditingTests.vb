@@ -76,12 +76,16 @@ Public Class EditingTests
             f.txtMainheading.Select(0, 3)
             f.FontDialog1.Font = New Font(FontFamily.GenericSerif, 20, FontStyle.Italic)
             Answering({"Cancel"}, Sub() clickFromBox("Font"))
+            Assert.False(f.txtMainheading.SelectionFont.Italic)
+            Answering({"OK"}, Sub() clickFromBox("Font"))
             Assert.True(f.txtMainheading.SelectionFont.Italic)
             f.txtMainheading.Select(4, 4)
             Assert.False(f.txtMainheading.SelectionFont.Italic)
 
             f.txtMainheading.Select(0, 0)
             f.ColorDialog1.Color = Color.Red
+            Answering({"Cancel"}, Sub() clickFromBox("Color"))
+            Assert.NotEqual(Color.Red.ToArgb, f.txtMainheading.ForeColor.ToArgb)
             Answering({"OK"}, Sub() clickFromBox("Color"))
             Assert.Equal(Color.Red.ToArgb, f.txtMainheading.ForeColor.ToArgb)
 
@@ -264,6 +268,12 @@ Public Class EditingTests
             Assert.Equal({"Ann"}, Shown(g.lstTestimonials))
             Assert.Equal("Template2.html", TemplateField(g))
             Assert.Equal("Template2.html", GetType(SalesPager.frmSalesB).GetField("gsTempFile", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(g))
+
+            ' A field cleared after opening stays cleared when the file opens again.
+            g.txtPageTitle.Text = ""
+            Assert.Single(Answering({"Yes"}, Sub() ClickTool(g, "Save")))
+            Answering({"Open"}, Sub() ClickTool(g, "Open"))
+            Assert.Equal("", g.txtPageTitle.Text)
         Finally
             IO.File.Delete(file)
             Finish(f)

@@ -7,9 +7,10 @@ Public Class PageTests
     Public Sub AFilledPageFillsEveryTokenOfTheTemplate()
         Dim f = FilledPage(2)
         Try
+            f.txtMetaKeywords.Text = "meta, café"
             Dim html = IO.File.ReadAllText(f.issCreateHTML(False))
             Assert.DoesNotContain("%%", html)
-            For Each value In {"<title>Page title</title>", "content=""Meta description""", "content=""meta, keywords""",
+            For Each value In {"<title>Page title</title>", "content=""Meta description""", "content=""meta, café""",
                                "<img src=""head.jpg""", "<img src=""cover.jpg"" align=""right""", "<td Background=foot.jpg ",
                                "background=""back.jpg""", "bordercolor=""#123456""", "bgcolor=""#ffffcc""", "From the desk of Ann Lee",
                                "<br>" & Now.DayOfWeek.ToString & ", ", "Sincerely,<br>Ann</p>", "<b>Widget: $49</b>",
