@@ -260,11 +260,11 @@ Partial Public Class frmSalesB
             Dim dr As DataRow, drs() As DataRow
             Dim bNewRow As Boolean = False
 
+            ' The field name is spliced into a DataTable filter, so it must not contain a
+            ' single quote. Only the first matching row is used.
+            drs = myDs.Tables("Fields").Select("FieldName='" & sFieldName & "'")
             ' Only non-empty text adds a row; an empty box clears a stored row.
-            If CType(txtText.text, Object) <> "" OrElse myDs.Tables("Fields").Select("FieldName='" & sFieldName & "'").Length > 0 Then
-                ' The field name is spliced into a DataTable filter, so it must not contain a
-                ' single quote. Only the first matching row is used.
-                drs = myDs.Tables("Fields").Select("FieldName='" & sFieldName & "'")
+            If CType(txtText.text, Object) <> "" OrElse drs.GetUpperBound(0) >= 0 Then
                 If drs.GetUpperBound(0) >= 0 Then
                     dr = drs(0)
                 Else
