@@ -1,8 +1,6 @@
 namespace WebClassLibrary {
     using System.Runtime.InteropServices;
     using System;
-    using Microsoft.Win32;
-    using System.Collections;
     
     
 	internal sealed partial class DWebClassEvents_EventProvider : DWebClassEvents_Event, System.IDisposable {
@@ -13,12 +11,9 @@ namespace WebClassLibrary {
         private System.Runtime.InteropServices.UCOMIConnectionPoint m_ConnectionPoint;
         
 		private void Init() {
-			System.Runtime.InteropServices.UCOMIConnectionPoint pPoint = null;
 			// IID of the event interface whose connection point is requested from the container.
-			System.Guid IID_DWebClassEvents = new System.Guid(new byte[] {
-																			 (byte)46, (byte)186, (byte)56, (byte)151, (byte)38, (byte)253, (byte)208, (byte)17, (byte)156, (byte)85, (byte)0, (byte)192, (byte)79, (byte)185, (byte)135, (byte)223});
-			m_ConnectionPointContainer.FindConnectionPoint(ref IID_DWebClassEvents, out pPoint);
-			m_ConnectionPoint = ((System.Runtime.InteropServices.UCOMIConnectionPoint)(pPoint));
+			System.Guid IID_DWebClassEvents = typeof(DWebClassEvents).GUID;
+			m_ConnectionPointContainer.FindConnectionPoint(ref IID_DWebClassEvents, out m_ConnectionPoint);
 			// A new list is created each time Init runs, so a re-init after the last removal
 			// starts empty.
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -31,7 +26,7 @@ namespace WebClassLibrary {
 			try {
 				// Null both before the first add and after the last remove has released the
 				// connection point.
-				if ((m_ConnectionPoint == null)) {
+				if (m_ConnectionPoint == null) {
 					Init();
 				}
 				DWebClassEvents_SinkHelper h = new DWebClassEvents_SinkHelper();
@@ -55,24 +50,20 @@ namespace WebClassLibrary {
 			try {
 				// There is no list before the first add_ or after the last remove_ or Dispose, and so
 				// nothing to remove.
-				int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+				int count = (m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count;
 				int index = 0;
-				for (
-				; ((index < count) 
-							== true); 
-				) {
-					DWebClassEvents_SinkHelper h = ((DWebClassEvents_SinkHelper)(m_aEventSinkHelpers[index]));
+				while (index < count) {
+					DWebClassEvents_SinkHelper h = (DWebClassEvents_SinkHelper)m_aEventSinkHelpers[index];
 					// Each helper holds only the delegate for the event it was added for, and its
 					// other slots stay null, hence the null check. Only the first matching helper
 					// is removed, so a handler added twice needs two removals.
-					if (((h.m_FatalErrorResponseDelegate != null) 
-								&& (h.m_FatalErrorResponseDelegate.Equals(f) == true))) {
+					if (h.m_FatalErrorResponseDelegate != null && h.m_FatalErrorResponseDelegate.Equals(f)) {
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(h.m_dwCookie);
 						// count was read before RemoveAt, so count > 1 means other helpers still
 						// use this connection point, possibly for other events. Only the removal
 						// of the last helper tears it down.
-						if ((count > 1)) {
+						if (count > 1) {
 							break;
 						}
 						// The last helper is gone. Releasing the connection point and dropping the
@@ -85,7 +76,7 @@ namespace WebClassLibrary {
 					}
 					// Advanced only when nothing matched. Every match path breaks out, so the
 					// shift caused by RemoveAt never skips an element.
-					index = (index + 1);
+					index = index + 1;
 				}
 			}
 			finally {
@@ -96,7 +87,7 @@ namespace WebClassLibrary {
 		public void add_EndRequest(DWebClassEvents_EndRequestEventHandler f) {
 			System.Threading.Monitor.Enter(this);
 			try {
-				if ((m_ConnectionPoint == null)) {
+				if (m_ConnectionPoint == null) {
 					Init();
 				}
 				DWebClassEvents_SinkHelper h = new DWebClassEvents_SinkHelper();
@@ -114,18 +105,14 @@ namespace WebClassLibrary {
 		public void remove_EndRequest(DWebClassEvents_EndRequestEventHandler f) {
 			System.Threading.Monitor.Enter(this);
 			try {
-				int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+				int count = (m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count;
 				int index = 0;
-				for (
-				; ((index < count) 
-							== true); 
-				) {
-					DWebClassEvents_SinkHelper h = ((DWebClassEvents_SinkHelper)(m_aEventSinkHelpers[index]));
-					if (((h.m_EndRequestDelegate != null) 
-								&& (h.m_EndRequestDelegate.Equals(f) == true))) {
+				while (index < count) {
+					DWebClassEvents_SinkHelper h = (DWebClassEvents_SinkHelper)m_aEventSinkHelpers[index];
+					if (h.m_EndRequestDelegate != null && h.m_EndRequestDelegate.Equals(f)) {
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(h.m_dwCookie);
-						if ((count > 1)) {
+						if (count > 1) {
 							break;
 						}
 						System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -133,7 +120,7 @@ namespace WebClassLibrary {
 						m_aEventSinkHelpers = null;
 						break;
 					}
-					index = (index + 1);
+					index = index + 1;
 				}
 			}
 			finally {
@@ -144,7 +131,7 @@ namespace WebClassLibrary {
 		public void add_BeginRequest(DWebClassEvents_BeginRequestEventHandler f) {
 			System.Threading.Monitor.Enter(this);
 			try {
-				if ((m_ConnectionPoint == null)) {
+				if (m_ConnectionPoint == null) {
 					Init();
 				}
 				DWebClassEvents_SinkHelper h = new DWebClassEvents_SinkHelper();
@@ -162,18 +149,14 @@ namespace WebClassLibrary {
 		public void remove_BeginRequest(DWebClassEvents_BeginRequestEventHandler f) {
 			System.Threading.Monitor.Enter(this);
 			try {
-				int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+				int count = (m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count;
 				int index = 0;
-				for (
-				; ((index < count) 
-							== true); 
-				) {
-					DWebClassEvents_SinkHelper h = ((DWebClassEvents_SinkHelper)(m_aEventSinkHelpers[index]));
-					if (((h.m_BeginRequestDelegate != null) 
-								&& (h.m_BeginRequestDelegate.Equals(f) == true))) {
+				while (index < count) {
+					DWebClassEvents_SinkHelper h = (DWebClassEvents_SinkHelper)m_aEventSinkHelpers[index];
+					if (h.m_BeginRequestDelegate != null && h.m_BeginRequestDelegate.Equals(f)) {
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(h.m_dwCookie);
-						if ((count > 1)) {
+						if (count > 1) {
 							break;
 						}
 						System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -181,7 +164,7 @@ namespace WebClassLibrary {
 						m_aEventSinkHelpers = null;
 						break;
 					}
-					index = (index + 1);
+					index = index + 1;
 				}
 			}
 			finally {
@@ -192,7 +175,7 @@ namespace WebClassLibrary {
 		public void add_Start(DWebClassEvents_StartEventHandler f) {
 			System.Threading.Monitor.Enter(this);
 			try {
-				if ((m_ConnectionPoint == null)) {
+				if (m_ConnectionPoint == null) {
 					Init();
 				}
 				DWebClassEvents_SinkHelper h = new DWebClassEvents_SinkHelper();
@@ -210,18 +193,14 @@ namespace WebClassLibrary {
 		public void remove_Start(DWebClassEvents_StartEventHandler f) {
 			System.Threading.Monitor.Enter(this);
 			try {
-				int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+				int count = (m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count;
 				int index = 0;
-				for (
-				; ((index < count) 
-							== true); 
-				) {
-					DWebClassEvents_SinkHelper h = ((DWebClassEvents_SinkHelper)(m_aEventSinkHelpers[index]));
-					if (((h.m_StartDelegate != null) 
-								&& (h.m_StartDelegate.Equals(f) == true))) {
+				while (index < count) {
+					DWebClassEvents_SinkHelper h = (DWebClassEvents_SinkHelper)m_aEventSinkHelpers[index];
+					if (h.m_StartDelegate != null && h.m_StartDelegate.Equals(f)) {
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(h.m_dwCookie);
-						if ((count > 1)) {
+						if (count > 1) {
 							break;
 						}
 						System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -229,7 +208,7 @@ namespace WebClassLibrary {
 						m_aEventSinkHelpers = null;
 						break;
 					}
-					index = (index + 1);
+					index = index + 1;
 				}
 			}
 			finally {
@@ -241,7 +220,7 @@ namespace WebClassLibrary {
 		/// that does not implement UCOMIConnectionPointContainer throws InvalidCastException here.
 		/// </summary>
 		public DWebClassEvents_EventProvider(object connectionPointContainer) {
-            this.m_ConnectionPointContainer = ((System.Runtime.InteropServices.UCOMIConnectionPointContainer)(connectionPointContainer));
+            this.m_ConnectionPointContainer = (System.Runtime.InteropServices.UCOMIConnectionPointContainer)connectionPointContainer;
         }
         public void Dispose() {
             // Calling SuppressFinalize after the explicit cleanup keeps the finalizer from running
@@ -259,19 +238,16 @@ namespace WebClassLibrary {
         private System.Runtime.InteropServices.UCOMIConnectionPoint m_ConnectionPoint;
         
 		private void Init() {
-			System.Runtime.InteropServices.UCOMIConnectionPoint pPoint = null;
 			// IID of the item event interface, looked up lazily as in the class-events provider.
-			System.Guid IID_DWebItemEvents = new System.Guid(new byte[] {
-																		   (byte)165, (byte)129, (byte)248, (byte)108, (byte)95, (byte)252, (byte)208, (byte)17, (byte)156, (byte)84, (byte)0, (byte)192, (byte)79, (byte)185, (byte)135, (byte)223});
-			m_ConnectionPointContainer.FindConnectionPoint(ref IID_DWebItemEvents, out pPoint);
-			m_ConnectionPoint = ((System.Runtime.InteropServices.UCOMIConnectionPoint)(pPoint));
+			System.Guid IID_DWebItemEvents = typeof(DWebItemEvents).GUID;
+			m_ConnectionPointContainer.FindConnectionPoint(ref IID_DWebItemEvents, out m_ConnectionPoint);
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 		
 		public void add_ProcessTag(DWebItemEvents_ProcessTagEventHandler f) {
 			System.Threading.Monitor.Enter(this);
 			try {
-				if ((m_ConnectionPoint == null)) {
+				if (m_ConnectionPoint == null) {
 					Init();
 				}
 				DWebItemEvents_SinkHelper h = new DWebItemEvents_SinkHelper();
@@ -291,20 +267,16 @@ namespace WebClassLibrary {
 		public void remove_ProcessTag(DWebItemEvents_ProcessTagEventHandler f) {
 			System.Threading.Monitor.Enter(this);
 			try {
-				int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+				int count = (m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count;
 				int index = 0;
-				for (
-				; ((index < count) 
-							== true); 
-				) {
-					DWebItemEvents_SinkHelper h = ((DWebItemEvents_SinkHelper)(m_aEventSinkHelpers[index]));
-					if (((h.m_ProcessTagDelegate != null) 
-								&& (h.m_ProcessTagDelegate.Equals(f) == true))) {
+				while (index < count) {
+					DWebItemEvents_SinkHelper h = (DWebItemEvents_SinkHelper)m_aEventSinkHelpers[index];
+					if (h.m_ProcessTagDelegate != null && h.m_ProcessTagDelegate.Equals(f)) {
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(h.m_dwCookie);
 						// count is the size before RemoveAt, so only the removal of the last
 						// helper releases the connection point and the list.
-						if ((count > 1)) {
+						if (count > 1) {
 							break;
 						}
 						System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -312,7 +284,7 @@ namespace WebClassLibrary {
 						m_aEventSinkHelpers = null;
 						break;
 					}
-					index = (index + 1);
+					index = index + 1;
 				}
 			}
 			finally {
@@ -323,7 +295,7 @@ namespace WebClassLibrary {
 		public void add_UserEvent(DWebItemEvents_UserEventEventHandler f) {
 			System.Threading.Monitor.Enter(this);
 			try {
-				if ((m_ConnectionPoint == null)) {
+				if (m_ConnectionPoint == null) {
 					Init();
 				}
 				DWebItemEvents_SinkHelper h = new DWebItemEvents_SinkHelper();
@@ -341,18 +313,14 @@ namespace WebClassLibrary {
 		public void remove_UserEvent(DWebItemEvents_UserEventEventHandler f) {
 			System.Threading.Monitor.Enter(this);
 			try {
-				int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+				int count = (m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count;
 				int index = 0;
-				for (
-				; ((index < count) 
-							== true); 
-				) {
-					DWebItemEvents_SinkHelper h = ((DWebItemEvents_SinkHelper)(m_aEventSinkHelpers[index]));
-					if (((h.m_UserEventDelegate != null) 
-								&& (h.m_UserEventDelegate.Equals(f) == true))) {
+				while (index < count) {
+					DWebItemEvents_SinkHelper h = (DWebItemEvents_SinkHelper)m_aEventSinkHelpers[index];
+					if (h.m_UserEventDelegate != null && h.m_UserEventDelegate.Equals(f)) {
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(h.m_dwCookie);
-						if ((count > 1)) {
+						if (count > 1) {
 							break;
 						}
 						System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -360,7 +328,7 @@ namespace WebClassLibrary {
 						m_aEventSinkHelpers = null;
 						break;
 					}
-					index = (index + 1);
+					index = index + 1;
 				}
 			}
 			finally {
@@ -371,7 +339,7 @@ namespace WebClassLibrary {
 		public void add_Respond(DWebItemEvents_RespondEventHandler f) {
 			System.Threading.Monitor.Enter(this);
 			try {
-				if ((m_ConnectionPoint == null)) {
+				if (m_ConnectionPoint == null) {
 					Init();
 				}
 				DWebItemEvents_SinkHelper h = new DWebItemEvents_SinkHelper();
@@ -389,18 +357,14 @@ namespace WebClassLibrary {
 		public void remove_Respond(DWebItemEvents_RespondEventHandler f) {
 			System.Threading.Monitor.Enter(this);
 			try {
-				int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+				int count = (m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count;
 				int index = 0;
-				for (
-				; ((index < count) 
-							== true); 
-				) {
-					DWebItemEvents_SinkHelper h = ((DWebItemEvents_SinkHelper)(m_aEventSinkHelpers[index]));
-					if (((h.m_RespondDelegate != null) 
-								&& (h.m_RespondDelegate.Equals(f) == true))) {
+				while (index < count) {
+					DWebItemEvents_SinkHelper h = (DWebItemEvents_SinkHelper)m_aEventSinkHelpers[index];
+					if (h.m_RespondDelegate != null && h.m_RespondDelegate.Equals(f)) {
 						m_aEventSinkHelpers.RemoveAt(index);
 						m_ConnectionPoint.Unadvise(h.m_dwCookie);
-						if ((count > 1)) {
+						if (count > 1) {
 							break;
 						}
 						System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -408,7 +372,7 @@ namespace WebClassLibrary {
 						m_aEventSinkHelpers = null;
 						break;
 					}
-					index = (index + 1);
+					index = index + 1;
 				}
 			}
 			finally {
@@ -419,7 +383,7 @@ namespace WebClassLibrary {
 		/// This only casts, and the lookup is deferred to the first add_ call.
 		/// </summary>
 		public DWebItemEvents_EventProvider(object connectionPointContainer) {
-            this.m_ConnectionPointContainer = ((System.Runtime.InteropServices.UCOMIConnectionPointContainer)(connectionPointContainer));
+            this.m_ConnectionPointContainer = (System.Runtime.InteropServices.UCOMIConnectionPointContainer)connectionPointContainer;
         }
         public void Dispose() {
             this.Finalize();
