@@ -10,7 +10,7 @@ namespace WebClassLibrary {
     /// </summary>
     [ComImport()]
     [Guid("198887E4-AC76-11D0-A77C-00A024A55AB0")]
-    [TypeLibType((short)(4096 | 64 | 16))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FHidden)]
     public interface IWebClassManager {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [DispId(1)]
@@ -22,8 +22,8 @@ namespace WebClassLibrary {
 
     [ComImport()]
     [Guid("B0CC5081-BE92-11D1-8D11-0000F8756A3E")]
-    [TypeLibType((short)(256 | 16))]
-    [InterfaceType((short)1)]
+    [TypeLibType(TypeLibTypeFlags.FOleAutomation | TypeLibTypeFlags.FHidden)]
+    [InterfaceType(ComInterfaceType.InterfaceIsIUnknown)]
     public interface IProcessWebClass {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void Process([MarshalAs(UnmanagedType.IDispatch)] object pdispServer, [MarshalAs(UnmanagedType.IDispatch)] object pdispApplication, [MarshalAs(UnmanagedType.IDispatch)] object pdispSession, [MarshalAs(UnmanagedType.IDispatch)] object pdispRequest, [MarshalAs(UnmanagedType.IDispatch)] object pdispResponse);
@@ -31,17 +31,17 @@ namespace WebClassLibrary {
 
     [ComImport()]
     [Guid("9738BA2E-FD26-11D0-9C55-00C04FB987DF")]
-    [InterfaceType((short)2)]
-    [TypeLibType((short)(4096 | 16))]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FHidden)]
     [DefaultMember("Start")]
     public interface DWebClassEvents {
         /// <summary>
-        /// DispId 0 makes Start the default member. TypeLibFunc 512 marks it as the user-interface
+        /// DispId 0 makes Start the default member. FUiDefault marks it as the user-interface
         /// default.
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [DispId(0)]
-        [TypeLibFunc((short)512)]
+        [TypeLibFunc(TypeLibFuncFlags.FUiDefault)]
         void Start();
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [DispId(2)]
@@ -56,13 +56,13 @@ namespace WebClassLibrary {
 
     [Guid("6CF881A5-FC5F-11D0-9C54-00C04FB987DF")]
     [ComImport()]
-    [InterfaceType((short)2)]
-    [TypeLibType((short)(4096 | 16))]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FHidden)]
     [DefaultMember("Respond")]
     public interface DWebItemEvents {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [DispId(0)]
-        [TypeLibFunc((short)512)]
+        [TypeLibFunc(TypeLibFuncFlags.FUiDefault)]
         void Respond();
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [DispId(3)]
@@ -109,10 +109,10 @@ namespace WebClassLibrary {
         /// <summary>
         /// With no handler, the SendDefault value passed in is returned unchanged.
         /// </summary>
-        public void FatalErrorResponse(ref bool a) {
+        public void FatalErrorResponse(ref bool SendDefault) {
             DWebClassEvents_FatalErrorResponseEventHandler eventDelegate = m_FatalErrorResponseDelegate;
             if (eventDelegate != null)
-                eventDelegate(ref a);
+                eventDelegate(ref SendDefault);
         }
 
         internal DWebClassEvents_SinkHelper() {
@@ -137,22 +137,22 @@ namespace WebClassLibrary {
                 eventDelegate();
         }
 
-        public void UserEvent(string a) {
+        public void UserEvent(string EventName) {
             DWebItemEvents_UserEventEventHandler eventDelegate = m_UserEventDelegate;
             if (eventDelegate != null)
-                eventDelegate(a);
+                eventDelegate(EventName);
         }
 
         /// <summary>
         /// Both out values are set before the handler check. With no handler the caller gets null
         /// contents and SendTags false.
         /// </summary>
-        public void ProcessTag(string a, out string b, out bool c) {
-            b = null;
-            c = false;
+        public void ProcessTag(string TagName, out string TagContents, out bool SendTags) {
+            TagContents = null;
+            SendTags = false;
             DWebItemEvents_ProcessTagEventHandler eventDelegate = m_ProcessTagDelegate;
             if (eventDelegate != null)
-                eventDelegate(a, out b, out c);
+                eventDelegate(TagName, out TagContents, out SendTags);
         }
 
         internal DWebItemEvents_SinkHelper() {
@@ -311,7 +311,7 @@ namespace WebClassLibrary {
         wcrErrSystemError = 9017
     }
 
-    [TypeLibType((short)16)]
+    [TypeLibType(TypeLibTypeFlags.FHidden)]
     public enum HTMLTagType {
         tagA,
         tagFORM,

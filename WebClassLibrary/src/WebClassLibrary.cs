@@ -6,10 +6,10 @@ namespace WebClassLibrary
 
     /// <summary>
     /// Outgoing event interface that the designer calls on a sink the host supplies.
-    /// InterfaceType(1) marks it IUnknown-based, so calls go through the vtable and the method
+    /// InterfaceIsIUnknown marks it IUnknown-based, so calls go through the vtable and the method
     /// order below must stay as declared.
     /// </summary>
-    [ComImport, TypeLibType(16), DefaultMember("NameChanged"), InterfaceType(1), Guid("FA6A55F5-458A-11D1-9C71-00C04FB987DF")]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FHidden), DefaultMember("NameChanged"), InterfaceType(ComInterfaceType.InterfaceIsIUnknown), Guid("FA6A55F5-458A-11D1-9C71-00C04FB987DF")]
     public interface _IWebItemSink
     {
         /// <summary>
@@ -38,7 +38,7 @@ namespace WebClassLibrary
     /// Dispatch-capable collection interface; DispIds identify members for late-bound callers, so
     /// keep each number unchanged when editing.
     /// </summary>
-    [ComImport, TypeLibType(0x1070), Guid("193556CE-4486-11D1-9C70-00C04FB987DF")]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FControl | TypeLibTypeFlags.FHidden), Guid("193556CE-4486-11D1-9C70-00C04FB987DF")]
     public interface _IWebItems
     {
         [return: MarshalAs(UnmanagedType.Interface)]
@@ -100,7 +100,7 @@ namespace WebClassLibrary
     /// Sink for collection-level changes, vtable-bound like _IWebItemSink, so the declaration order
     /// of its methods must not change.
     /// </summary>
-    [ComImport, TypeLibType(0x10), InterfaceType(1), DefaultMember("ItemAdded"), Guid("FA6A55F3-458A-11D1-9C71-00C04FB987DF")]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FHidden), InterfaceType(ComInterfaceType.InterfaceIsIUnknown), DefaultMember("ItemAdded"), Guid("FA6A55F3-458A-11D1-9C71-00C04FB987DF")]
     public interface _IWebItemsSink
     {
         /// <summary>
