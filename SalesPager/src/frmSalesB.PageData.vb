@@ -1,6 +1,5 @@
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Color
-Imports System.Random
 
 
 Partial Public Class frmSalesB
@@ -22,34 +21,34 @@ Partial Public Class frmSalesB
 
     Sub issNext()
         ' No bounds check: the caller must only call this when the next button is enabled.
-        ' Buttons(5) is disabled on the Finish tab to keep the index in range.
+        ' The next button is disabled on the Finish tab to keep the index in range.
         TabControl1.SelectedTab = TabControl1.TabPages(TabControl1.SelectedIndex + 1)
         ' The tab is recognised by its caption, so renaming the Templates or Finish page changes
         ' which buttons are turned off.
         If TabControl1.SelectedTab.Text = "Templates" Then
-            Me.ToolBar1.Buttons(4).Enabled = False
+            Me.ToolBar1.Buttons(VB_PREV_BUTTON_INDEX).Enabled = False
         Else
-            Me.ToolBar1.Buttons(4).Enabled = True
+            Me.ToolBar1.Buttons(VB_PREV_BUTTON_INDEX).Enabled = True
         End If
         If TabControl1.SelectedTab.Text = "Finish" Then
-            Me.ToolBar1.Buttons(5).Enabled = False
+            Me.ToolBar1.Buttons(VB_NEXT_BUTTON_INDEX).Enabled = False
         Else
-            Me.ToolBar1.Buttons(5).Enabled = True
+            Me.ToolBar1.Buttons(VB_NEXT_BUTTON_INDEX).Enabled = True
         End If
     End Sub
     Sub issPrev()
-        ' Buttons(4) is disabled on the Templates tab, so this is only reached when a previous tab
-        ' exists.
+        ' The previous button is disabled on the Templates tab, so this is only reached when a
+        ' previous tab exists.
         TabControl1.SelectedTab = TabControl1.TabPages(TabControl1.SelectedIndex - 1)
         If TabControl1.SelectedTab.Text = "Templates" Then
-            Me.ToolBar1.Buttons(4).Enabled = False
+            Me.ToolBar1.Buttons(VB_PREV_BUTTON_INDEX).Enabled = False
         Else
-            Me.ToolBar1.Buttons(4).Enabled = True
+            Me.ToolBar1.Buttons(VB_PREV_BUTTON_INDEX).Enabled = True
         End If
         If TabControl1.SelectedTab.Text = "Finish" Then
-            Me.ToolBar1.Buttons(5).Enabled = False
+            Me.ToolBar1.Buttons(VB_NEXT_BUTTON_INDEX).Enabled = False
         Else
-            Me.ToolBar1.Buttons(5).Enabled = True
+            Me.ToolBar1.Buttons(VB_NEXT_BUTTON_INDEX).Enabled = True
         End If
     End Sub
     Sub issLoadTempThumbs()
@@ -234,11 +233,11 @@ Partial Public Class frmSalesB
                     Case "GuarenteeColorStr"
                         txtText.backcolor = Color.FromArgb( _
                         CInt(nz(dr.Item("FieldData"), _
-                        CType(RGB(255, 255, 204), String))))
+                        RGB(255, 255, 204))))
                     Case Else
                         ' TextBox reads FieldData and RichTextBox reads FieldRTF, so formatting is
                         ' restored only for rich boxes. Other control types load nothing.
-                        Select Case CType(txtText, Object).GetType.Name.ToUpper
+                        Select Case txtText.GetType.Name.ToUpper
                             Case "TEXTBOX"
                                 txtText.text = nz(dr.Item("FieldData"), "")
                             Case "RICHTEXTBOX"
@@ -264,7 +263,7 @@ Partial Public Class frmSalesB
             ' single quote. Only the first matching row is used.
             drs = myDs.Tables("Fields").Select("FieldName='" & sFieldName & "'")
             ' Only non-empty text adds a row; an empty box clears a stored row.
-            If CType(txtText.text, Object) <> "" OrElse drs.GetUpperBound(0) >= 0 Then
+            If txtText.text <> "" OrElse drs.GetUpperBound(0) >= 0 Then
                 If drs.GetUpperBound(0) >= 0 Then
                     dr = drs(0)
                 Else
@@ -282,21 +281,20 @@ Partial Public Class frmSalesB
                         ' Color.FromArgb.
                         dr.Item("FieldData") = txtText.backcolor.toargb
                     Case Else
-                        If nz(dr.Item("FieldData"), "") <> CType(txtText.Text, Object) Then
+                        If nz(dr.Item("FieldData"), "") <> txtText.Text Then
                             fDirty = True
                         End If
                         dr.Item("FieldData") = txtText.Text
                         ' The control's runtime type name picks the columns. A TextBox fills all
                         ' three text columns with plain text so every row is complete; any other
                         ' type leaves FieldRTF and FieldHTML unset.
-                        Select Case CType(txtText, Object).GetType.Name.ToUpper
+                        Select Case txtText.GetType.Name.ToUpper
                             Case "TEXTBOX"
                                 dr.Item("FieldRTF") = txtText.text
                                 dr.Item("FieldHTML") = txtText.text
                             Case "RICHTEXTBOX"
                                 dr.Item("FieldRTF") = txtText.Rtf
-                                Dim sFilePath As String = ""
-                                dr.Item("FieldHTML") = rtf2html3(txtText.Rtf, sFilePath)
+                                dr.Item("FieldHTML") = rtf2html3(txtText.Rtf, "")
                         End Select
                 End Select
                 ' The row joins the table only after its columns are filled.
@@ -326,7 +324,6 @@ Partial Public Class frmSalesB
     Function issSaveFile() As Boolean
         Dim r As DialogResult
         Dim sNewFileName As String
-        Dim sCurFileName As String
         Try
             ' Pulls the current box contents into myDs before fDirty is tested, so edits made
             ' since the last save still trigger the prompt.
@@ -350,8 +347,7 @@ Partial Public Class frmSalesB
                             fDirty = False
                             Return True
                         Else
-                            sCurFileName = gsOpenFileName
-                            myDs.WriteXml(sCurFileName, XmlWriteMode.WriteSchema)
+                            myDs.WriteXml(gsOpenFileName, XmlWriteMode.WriteSchema)
                             fDirty = False
                             Return True
                         End If
