@@ -197,7 +197,7 @@ Partial Public Class frmSalesB
     End Sub
 
     Private Sub btnSaveHTML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveHTML.Click
-        Dim t As String = InputBox("Enter the name of your project")
+        Dim myProjectName As String = InputBox("Enter the name of your project")
         Dim myHTML As String
         Dim myDestinationPath As String
         Dim myDestinationFilePath As String
@@ -211,15 +211,15 @@ Partial Public Class frmSalesB
         Dim myOriginalBackGraphics As String
 
         ' An empty project name, which is also what Cancel returns, skips the whole save.
-        If t <> "" Then
+        If myProjectName <> "" Then
             myDestinationPath = Application.StartupPath & "\savedprojects"
-            myGraphicsPath = myDestinationPath & "\" & t & "\images"
+            myGraphicsPath = myDestinationPath & "\" & myProjectName & "\images"
 
             If Not Directory.Exists(myDestinationPath) Then
                 Directory.CreateDirectory(myDestinationPath)
             End If
 
-            myDestinationPath = myDestinationPath & "\" & t
+            myDestinationPath = myDestinationPath & "\" & myProjectName
 
             If Not Directory.Exists(myDestinationPath) Then
                 Directory.CreateDirectory(myDestinationPath)
@@ -296,7 +296,7 @@ Partial Public Class frmSalesB
 
 
     Private Sub btnGetBorderColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetBorderColor.Click
-        Dim strSTH, strText As String
+        Dim strText As String
         Dim start, Last As Integer
 
         If ColorDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
@@ -306,8 +306,7 @@ Partial Public Class frmSalesB
         ' is turned into HTML, and the color value is read back out of that HTML.
         txtColor.SelectAll()
         txtColor.SelectionColor = ColorDialog1.Color
-        strSTH = rtf2html3(txtColor.Rtf, "")
-        strText = strSTH
+        strText = rtf2html3(txtColor.Rtf, "")
         ' The +7 skips the six characters of "color=" plus one more, taken to be an opening quote.
         ' For example, in color="#ffffcc" followed by a space, start lands on '#'.
         start = strText.IndexOf("color=") + 7
@@ -320,7 +319,7 @@ Partial Public Class frmSalesB
     End Sub
 
     Private Sub btnGetBackColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetBackColor.Click
-        Dim strSTH, strText As String
+        Dim strText As String
         Dim start, Last As Integer
 
         If ColorDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
@@ -328,8 +327,7 @@ Partial Public Class frmSalesB
 
         txtColor.SelectAll()
         txtColor.SelectionColor = ColorDialog1.Color
-        strSTH = rtf2html3(txtColor.Rtf, "")
-        strText = strSTH
+        strText = rtf2html3(txtColor.Rtf, "")
         ' Same parsing as the border color: skip "color=" and the opening quote, then stop before
         ' the closing quote.
         start = strText.IndexOf("color=") + 7
@@ -341,7 +339,7 @@ Partial Public Class frmSalesB
 
 
     Private Sub btnGetTestimonialColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetTestimonialColor.Click
-        Dim strSTH, strText As String
+        Dim strText As String
         Dim start, Last As Integer
 
         If ColorDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
@@ -349,8 +347,7 @@ Partial Public Class frmSalesB
 
         txtColor.SelectAll()
         txtColor.SelectionColor = ColorDialog1.Color
-        strSTH = rtf2html3(txtColor.Rtf, "")
-        strText = strSTH
+        strText = rtf2html3(txtColor.Rtf, "")
         ' Same parsing as the border color; the text is the HTML color for the testimonial box.
         start = strText.IndexOf("color=") + 7
         Last = strText.IndexOf(" ", start)
@@ -360,7 +357,7 @@ Partial Public Class frmSalesB
     End Sub
 
     Private Sub btnGetGuaranteeColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetGuaranteeColor.Click
-        Dim strSTH, strText As String
+        Dim strText As String
         Dim start, Last As Integer
 
         If ColorDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
@@ -368,8 +365,7 @@ Partial Public Class frmSalesB
 
         txtColor.SelectAll()
         txtColor.SelectionColor = ColorDialog1.Color
-        strSTH = rtf2html3(txtColor.Rtf, "")
-        strText = strSTH
+        strText = rtf2html3(txtColor.Rtf, "")
         ' Same parsing as the border color; the text is the HTML color for the guarantee box.
         start = strText.IndexOf("color=") + 7
         Last = strText.IndexOf(" ", start)

@@ -33,26 +33,24 @@ Partial Public Class frmSalesB
     ''' </summary>
     Public Function issBuildTestimonial() As String
         Dim myRow As DataRow
-        Dim sFeature As String
+        Dim sTestimonial As String
         Try
             If myDs.Tables("Testimonials").Rows.Count > iCurTestimonialIndex Then
 
                 myRow = myDs.Tables("Testimonials").Rows.Item(iCurTestimonialIndex)
-                sFeature = ""
-                sFeature = sFeature & "<table borderColor=""#111111"" cellSpacing=""0"" cellPadding=""5"" width=""90%"" bgColor=""#c0c0c0"""
-                sFeature = sFeature & " border=""1"" >"
-                sFeature = sFeature & "<tr>"
-                ' Column lookup by name falls back to a case-insensitive match, so "BackCOlor"
-                ' reads the BackColor column. That column holds an HTML color string such as
-                ' "#ffffcc".
-                sFeature = sFeature & "<td width=""90%"" bgColor=""" & myRow("BackCOlor") & """><FONT face=""Arial"" size=""2""><FONT face=""Verdana"" size=""2"">" & myRow("Testimonial")
-                sFeature = sFeature & "</FONT>"
-                sFeature = sFeature & "<P><FONT face=""Verdana"" size=""2""><B>" & myRow("Name") & " <a target=""_blank"" href=""" & myRow("WebSite") & """>"
-                sFeature = sFeature & myRow("WebSite") & "</a></B></FONT></P>"
-                sFeature = sFeature & "</FONT></td></tr></table><p>&nbsp;</p>"
+                sTestimonial = ""
+                sTestimonial = sTestimonial & "<table borderColor=""#111111"" cellSpacing=""0"" cellPadding=""5"" width=""90%"" bgColor=""#c0c0c0"""
+                sTestimonial = sTestimonial & " border=""1"" >"
+                sTestimonial = sTestimonial & "<tr>"
+                ' The BackColor column holds an HTML color string such as "#ffffcc".
+                sTestimonial = sTestimonial & "<td width=""90%"" bgColor=""" & myRow("BackColor") & """><FONT face=""Arial"" size=""2""><FONT face=""Verdana"" size=""2"">" & myRow("Testimonial")
+                sTestimonial = sTestimonial & "</FONT>"
+                sTestimonial = sTestimonial & "<P><FONT face=""Verdana"" size=""2""><B>" & myRow("Name") & " <a target=""_blank"" href=""" & myRow("WebSite") & """>"
+                sTestimonial = sTestimonial & myRow("WebSite") & "</a></B></FONT></P>"
+                sTestimonial = sTestimonial & "</FONT></td></tr></table><p>&nbsp;</p>"
 
                 iCurTestimonialIndex = iCurTestimonialIndex + 1
-                Return sFeature
+                Return sTestimonial
             Else
                 Return ""
             End If
@@ -68,23 +66,23 @@ Partial Public Class frmSalesB
     ''' </summary>
     Public Function issBuildBonus() As String
         Dim myRow As DataRow
-        Dim sFeature As String
+        Dim sBonus As String
 
         Try
             If myDs.Tables("Bonuses").Rows.Count > iCurBonusIndex Then
                 myRow = myDs.Tables("Bonuses").Rows.Item(iCurBonusIndex)
 
-                sFeature = ""
+                sBonus = ""
 
                 'We only need to add the yes today line once
                 If iCurBonusIndex = 0 Then
-                    sFeature = sFeature & "<FONT face=""Verdana"" size=""2"">"
+                    sBonus = sBonus & "<FONT face=""Verdana"" size=""2"">"
 
-                    sFeature = sFeature & "<p align=""center"" class=""copyV"">" & sBonus1
-                    sFeature = sFeature & "YES today!</strong></p>"
-                    sFeature = sFeature & "<p align=""left"" class=""copyV""><strong>" & sBonus2
-                    sFeature = sFeature & "</strong><br>"
-                    sFeature = sFeature & "</p>"
+                    sBonus = sBonus & "<p align=""center"" class=""copyV"">" & sBonus1
+                    sBonus = sBonus & "YES today!</strong></p>"
+                    sBonus = sBonus & "<p align=""left"" class=""copyV""><strong>" & sBonus2
+                    sBonus = sBonus & "</strong><br>"
+                    sBonus = sBonus & "</p>"
 
 
                 End If
@@ -92,22 +90,22 @@ Partial Public Class frmSalesB
 
                 'Added class name in  paragraph in ><p align="center" class="copyV">
                 '*and remove color on Bonus# title in feature desc 
-                sFeature = sFeature & "<p align=""left"" class=""copyV""><strong>" & "Bonus #" & iCurBonusIndex + 1 & ": </strong>"
-                sFeature = sFeature & "	</p>"
-                sFeature = sFeature & "</FONT><FONT face=""Arial"" size=""2"">"
-                sFeature = sFeature & "	<p align=""left"" class=""copyV"">"
+                sBonus = sBonus & "<p align=""left"" class=""copyV""><strong>" & "Bonus #" & iCurBonusIndex + 1 & ": </strong>"
+                sBonus = sBonus & "	</p>"
+                sBonus = sBonus & "</FONT><FONT face=""Arial"" size=""2"">"
+                sBonus = sBonus & "	<p align=""left"" class=""copyV"">"
 
 
 
-                sFeature = sFeature & "<B><FONT face=""Verdana"" size=""2"" color=""#ff0000"">"
-                sFeature = sFeature & "<span style=""BACKGROUND-COLOR: #ffff00"">" & myRow("Bonus") & "</span>"
-                sFeature = sFeature & "Value " & myRow("Value") & "</FONT></B></p>"
-                sFeature = sFeature & "<FONT face=""Verdana"" size=""2"">" & myRow("Description") & "</FONT>"
+                sBonus = sBonus & "<B><FONT face=""Verdana"" size=""2"" color=""#ff0000"">"
+                sBonus = sBonus & "<span style=""BACKGROUND-COLOR: #ffff00"">" & myRow("Bonus") & "</span>"
+                sBonus = sBonus & "Value " & myRow("Value") & "</FONT></B></p>"
+                sBonus = sBonus & "<FONT face=""Verdana"" size=""2"">" & myRow("Description") & "</FONT>"
 
                 ' The heading built from sBonus1 and sBonus2 depends on this index being 0, so it
                 ' appears only before the first bonus of a generation.
                 iCurBonusIndex = iCurBonusIndex + 1
-                Return sFeature
+                Return sBonus
             Else
                 Return ""
             End If
@@ -125,7 +123,7 @@ Partial Public Class frmSalesB
         Dim sWord As String
         Dim sTemp As String
         Dim sNewFileName As String
-        Dim iTemp, iStart, j, k, i As Integer
+        Dim iEnd, iStart, i As Integer
         Dim Encoder As System.Text.UTF8Encoding
         Dim temp() As Byte
         Dim myRows() As DataRow
@@ -159,10 +157,10 @@ Partial Public Class frmSalesB
             ' because every token, known or not, is replaced.
             Do While iStart >= 0
 
-                iTemp = sHTML.IndexOf("%%", iStart + 2)
-                ' A "%%" with no closing partner leaves iTemp at -1, so Substring throws. The
+                iEnd = sHTML.IndexOf("%%", iStart + 2)
+                ' A "%%" with no closing partner leaves iEnd at -1, so Substring throws. The
                 ' catch shows the error and the function returns Nothing without writing the file.
-                sWord = sHTML.Substring(iStart, iTemp - iStart)
+                sWord = sHTML.Substring(iStart, iEnd - iStart)
                 ' Removing every "%" leaves the token's own text, e.g. "%%Headline%%" gives
                 ' "Headline".
                 sWord = sWord.Replace("%", "")
@@ -172,7 +170,7 @@ Partial Public Class frmSalesB
                         sTemp = issBuildFeature()
                         ' Only this one occurrence is replaced, so each "%%Feature%%" in the
                         ' template takes the next feature row in order.
-                        sHTML = sHTML.Substring(0, iStart) & sTemp & sHTML.Substring(iTemp + 2)
+                        sHTML = sHTML.Substring(0, iStart) & sTemp & sHTML.Substring(iEnd + 2)
 
                     Case "FeatureEND"
                         sTemp = ""
@@ -182,11 +180,11 @@ Partial Public Class frmSalesB
                         For i = iCurFeatureIndex To myDs.Tables("Features").Rows.Count
                             sTemp = sTemp & issBuildFeature()
                         Next
-                        sHTML = sHTML.Substring(0, iStart) & sTemp & sHTML.Substring(iTemp + 2)
+                        sHTML = sHTML.Substring(0, iStart) & sTemp & sHTML.Substring(iEnd + 2)
 
                     Case "Bonus"
                         sTemp = issBuildBonus()
-                        sHTML = sHTML.Substring(0, iStart) & sTemp & sHTML.Substring(iTemp + 2)
+                        sHTML = sHTML.Substring(0, iStart) & sTemp & sHTML.Substring(iEnd + 2)
 
                     Case "BonusEND"
                         sTemp = ""
@@ -194,12 +192,12 @@ Partial Public Class frmSalesB
                         For i = iCurBonusIndex To myDs.Tables("Bonuses").Rows.Count
                             sTemp = sTemp & issBuildBonus()
                         Next
-                        sHTML = sHTML.Substring(0, iStart) & sTemp & sHTML.Substring(iTemp + 2)
+                        sHTML = sHTML.Substring(0, iStart) & sTemp & sHTML.Substring(iEnd + 2)
 
 
                     Case "Testimonial"
                         sTemp = issBuildTestimonial()
-                        sHTML = sHTML.Substring(0, iStart) & sTemp & sHTML.Substring(iTemp + 2)
+                        sHTML = sHTML.Substring(0, iStart) & sTemp & sHTML.Substring(iEnd + 2)
 
                     Case "TestimonialEND"
                         sTemp = ""
@@ -207,7 +205,7 @@ Partial Public Class frmSalesB
                         For i = iCurTestimonialIndex To myDs.Tables("Testimonials").Rows.Count
                             sTemp = sTemp & issBuildTestimonial()
                         Next
-                        sHTML = sHTML.Substring(0, iStart) & sTemp & sHTML.Substring(iTemp + 2)
+                        sHTML = sHTML.Substring(0, iStart) & sTemp & sHTML.Substring(iEnd + 2)
 
 
                     Case "FooterImage"
@@ -276,14 +274,13 @@ Partial Public Class frmSalesB
 
     Public Sub issBuildFeaturesList()
         Dim myRow As DataRow
-        Dim myitem As ListViewItem
 
         Try
             lstFeatures.Items.Clear()
 
             For Each myRow In myDs.Tables("Features").Rows
 
-                myitem = lstFeatures.Items.Add(myRow("Feature"))
+                lstFeatures.Items.Add(myRow("Feature"))
 
             Next
 
@@ -350,7 +347,7 @@ Partial Public Class frmSalesB
     Private Sub ToolBar1_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
         Dim myRows() As DataRow
         Dim myRow As DataRow
-        Dim f As DialogResult
+        Dim myResponse As DialogResult
 
         Select Case e.Button.Text
             Case "New"
@@ -369,8 +366,8 @@ Partial Public Class frmSalesB
                 If issSaveFile() Then
 
                     Me.OpenFileDialog1.Filter = "Sales Files|*.xml"
-                    f = Me.OpenFileDialog1.ShowDialog()
-                    If f <> DialogResult.Cancel Then
+                    myResponse = Me.OpenFileDialog1.ShowDialog()
+                    If myResponse <> DialogResult.Cancel Then
                         issCreateNewPage()
                         ' ReadSchema applies the schema stored in the file before its rows are
                         ' read.
@@ -483,7 +480,6 @@ Partial Public Class frmSalesB
     Private Sub btnSaveFeature_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveFeature.Click
         Dim myRow As DataRow
         Dim myRows() As DataRow
-        Dim myitem As ListViewItem
 
         If txtFeature.Text <> "" And txtFeatureDesc.Text <> "" Then
 
