@@ -126,6 +126,7 @@ Partial Public Class frmSalesB
         Dim iEnd, iStart, i As Integer
         Dim Encoder As System.Text.UTF8Encoding
         Dim temp() As Byte
+        Dim preamble() As Byte
         Dim myRows() As DataRow
         Dim myRow As DataRow
 
@@ -254,7 +255,8 @@ Partial Public Class frmSalesB
             Encoder.GetBytes(sHTML, 0, sHTML.Length, temp, 0)
 
             'write replaced file
-            fs.Write(Encoder.GetPreamble, 0, Encoder.GetPreamble.Length)
+            preamble = Encoder.GetPreamble
+            fs.Write(preamble, 0, preamble.Length)
             fs.Write(temp, 0, temp.Length)
             fs.Close()
 
